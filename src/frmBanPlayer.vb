@@ -7,11 +7,11 @@ Public Class frmBanPlayer
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         With frmMain
-            .AlliedGrid.DefaultCellStyle.SelectionBackColor = Color.White
-            .AlliedGrid.DefaultCellStyle.SelectionForeColor = Color.MediumBlue
+            .AlliedGrid.SelectionBackColor = Color.White
+            .AlliedGrid.SelectionForeColor = Color.MediumBlue
 
-            .AxisGrid.DefaultCellStyle.SelectionBackColor = Color.White
-            .AxisGrid.DefaultCellStyle.SelectionForeColor = Color.Crimson
+            .AxisGrid.SelectionBackColor = Color.White
+            .AxisGrid.SelectionForeColor = Color.Crimson
         End With
         Me.Close()
     End Sub
@@ -45,16 +45,16 @@ Public Class frmBanPlayer
 
             ' Only announced without ModManager; with it, BanMessage is passed to the ban command
             ' instead.
-            If Not BanMessage = "" And My.Settings.UseModManager = False Then
-                SendValue = .Send("game.sayall """ & "Banning player " & PlayerToBeBanned & " " & BanMessage & """")
+            If Not BanMessage = "" And .UseBF2CC = False Then
+                SendValue = .Send("exec game.sayall """ & "Banning player " & PlayerToBeBanned & " " & BanMessage & """")
 
             End If
             If .AxisorAllied = True Then
                 ' RowToRemove is a String converted implicitly to the row index, so it must hold
                 ' digits.
-                .AxisGrid.Rows.RemoveAt(RowToRemove)
+                CType(.AxisGrid.DataSource, DataView).Delete(RowToRemove)
             Else
-                .AlliedGrid.Rows.RemoveAt(RowToRemove)
+                CType(.AlliedGrid.DataSource, DataView).Delete(RowToRemove)
             End If
             ' Hidden before the wait so the dialog can't be clicked again while the loop pumps
             ' messages.
@@ -67,18 +67,18 @@ Public Class frmBanPlayer
                 Application.DoEvents()
             End While
             ' Any other mode leaves TimeOfBan as Nothing, which concatenates as an empty field.
-            Select Case My.Settings.BanLengthMode
-                Case 1
+            Select Case True
+                Case .banPerm
                     TimeOfBan = "perm"
-                Case 2
+                Case .BanRound
                     TimeOfBan = "round"
 
-                Case 3
-                    TimeOfBan = My.Settings.BanTimeLength
+                Case .BanTime
+                    TimeOfBan = .BanTimeVal
             End Select
             ' The radio buttons share one group box, so only one of these blocks runs.
             If radIP.Checked Then
-                If My.Settings.UseModManager = True Then
+                If .UseBF2CC = True Then
                     SendValue = .Send("exec admin.banplayer " & BannedPlayerID & " " & TimeOfBan & " " & BanMessage)
                 Else
                     SendValue = .Send("exec admin.banplayer " & BannedPlayerID & " " & TimeOfBan)
@@ -86,7 +86,7 @@ Public Class frmBanPlayer
                 .ConsoleMsg("Banned I.P of player (ID:" & BannedPlayerID & ") " & PlayerToBeBanned, 0)
             End If
             If radCD.Checked = True Then
-                If My.Settings.UseModManager = True Then
+                If .UseBF2CC = True Then
                     SendValue = .Send("exec admin.banplayerkey " & BannedPlayerID & " " & TimeOfBan & " " & BanMessage)
                 Else
                     SendValue = .Send("exec admin.banplayerkey " & BannedPlayerID & " " & TimeOfBan)
@@ -108,17 +108,17 @@ Public Class frmBanPlayer
             Me.Close()
             .PlayerSelected = False
             .EnableDisable(2)
-            .AlliedGrid.DefaultCellStyle.SelectionBackColor = Color.White
-            .AlliedGrid.DefaultCellStyle.SelectionForeColor = Color.MediumBlue
+            .AlliedGrid.SelectionBackColor = Color.White
+            .AlliedGrid.SelectionForeColor = Color.MediumBlue
 
-            .AxisGrid.DefaultCellStyle.SelectionBackColor = Color.White
-            .AxisGrid.DefaultCellStyle.SelectionForeColor = Color.Crimson
+            .AxisGrid.SelectionBackColor = Color.White
+            .AxisGrid.SelectionForeColor = Color.Crimson
         End With
     End Sub
 
     Private Sub frmBanPlayer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Text = " Ban Player " & PlayerToBeBanned & "?"
-        If My.Settings.UseModManager = True Then
+        If frmMain.UseBF2CC = True Then
             ' radMM starts disabled in the designer and is enabled only when the ModManager
             ' setting is on.
             radMM.Enabled = True

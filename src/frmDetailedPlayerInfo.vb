@@ -3,10 +3,10 @@ Public Class frmDetailedPlayerInfo
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         ' Restore both team grids' selection colours on the main form before this window closes.
         With frmMain
-            .AlliedGrid.DefaultCellStyle.SelectionBackColor = Color.White
-            .AlliedGrid.DefaultCellStyle.SelectionForeColor = Color.MediumBlue
-            .AxisGrid.DefaultCellStyle.SelectionBackColor = Color.White
-            .AxisGrid.DefaultCellStyle.SelectionForeColor = Color.Crimson
+            .AlliedGrid.SelectionBackColor = Color.White
+            .AlliedGrid.SelectionForeColor = Color.MediumBlue
+            .AxisGrid.SelectionBackColor = Color.White
+            .AxisGrid.SelectionForeColor = Color.Crimson
         End With
         Me.Close()
     End Sub

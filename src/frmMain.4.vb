@@ -326,7 +326,7 @@ Endcap:
     ''' the text in quotes. File number 2 is fixed, so it must not be held open elsewhere when this
     ''' runs.
     ''' </summary>
-    Private Sub ConsoleMsg(ByVal Message As String)
+    Public Sub ConsoleMsg(ByVal Message As String, Optional ByVal Mode As Short = 0)
         Dim CurTime As Date = Now()
         On Error GoTo ErrHndlr
         FileOpen(2, Directory.GetCurrentDirectory & "\settings\rcon.log", OpenMode.Append)

@@ -681,5 +681,17 @@ errcatch:
         ConsoleMsg("Error gettting status")
 
     End Sub
+    Public Sub ShowModManager()
+        'Shows ModManager's kick words and ban words in the console
+        CommandResult = Send("kicker listKickWords")
+        txtConsole.Text = txtConsole.Text & "Kick Words:" & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
+        CommandResult = Send("kicker listBanWords")
+        txtConsole.Text = txtConsole.Text & "Ban Words:" & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
+    End Sub
+    Public Sub ShowMsgs()
+        'Shows ModManager's timed messages in the console
+        CommandResult = Send("announcer listTimed")
+        txtConsole.Text = txtConsole.Text & "Timed Messages:" & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
+    End Sub
 
 End Class

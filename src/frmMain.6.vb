@@ -56,19 +56,19 @@ Partial Public Class frmMain
     ''' <summary>
     ''' 31 rows of 4 columns.
     ''' </summary>
-    Private MapInfo(30, 3) As String ' store map info MAP NAME, MAPSEL ID"s and server's map id"s
+    Public MapInfo(30, 3) As String ' store map info MAP NAME, MAPSEL ID"s and server's map id"s
     Private MapSelected As Boolean = False ' as variable name
     ''' <summary>
     ''' 66 rows of 9 columns. The loops start at 1, so row 0 is never filled by them. Column 0 is
     ''' the ID, 1 the name, 2 the address, 3 the key hash.
     ''' </summary>
     Private PlayerInfo(65, 8) As String ' player id, name, ping, etc
-    Private PlayerSelected As Boolean = False ' as variable name
+    Public PlayerSelected As Boolean = False ' as variable name
     ''' <summary>
     ''' 101 rows of 2 columns.
     ''' </summary>
-    Private IPBanInfo(100, 1) As String
-    Private KeyBanInfo(100, 1) As String
+    Public IPBanInfo(100, 1) As String
+    Public KeyBanInfo(100, 1) As String
     Private BanSelected As Boolean = False
 
     Private MapDT As DataTable = New DataTable
@@ -79,13 +79,13 @@ Partial Public Class frmMain
 
     Private ConnectionDisabled As Boolean = True ' disables the connect button if user has just disconnected
 
-    Private AxisorAllied As Boolean = False ' as variable name
+    Public AxisorAllied As Boolean = False ' as variable name
 
-    Private UseBF2CC As Boolean = True
+    Public UseBF2CC As Boolean = True
     Private BF2CCMsg As Boolean = False
-    Private ExpertMode As Boolean = False
+    Public ExpertMode As Boolean = False
 
-    Private AutoRefresh As Boolean = False
+    Public AutoRefresh As Boolean = False
 #End Region
 
 #Region " FORM LOAD and CLOSE EVENTS "
@@ -223,7 +223,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' 1 disables the command controls and 2 enables them. Any other value changes nothing.
     ''' </summary>
-    Private Sub EnableDisable(ByVal pmode As Short)
+    Public Sub EnableDisable(ByVal pmode As Short)
         Const TrueStatement As Boolean = True
         If pmode = 1 Then ' disable controls
             btnRefresh.Enabled = False

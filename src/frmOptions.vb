@@ -47,9 +47,9 @@ Public Class frmOptions
         Write(1, radBanRound.Checked())
         Write(1, radTimeBan.Checked())
         Write(1, txtBanTime.Text)
-        Write(1, frmMain.GlobalForm.ExpertMode())
-        Write(1, frmMain.GlobalForm.AutoRefresh())
-        Write(1, frmMain.GlobalForm.UseBF2CC())
+        Write(1, frmMain.GlobalForm.ExpertMode)
+        Write(1, frmMain.GlobalForm.AutoRefresh)
+        Write(1, frmMain.GlobalForm.UseBF2CC)
         FileClose(1)
 
         Me.Close()
