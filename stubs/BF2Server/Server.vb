@@ -59,6 +59,15 @@ Public Class Server
     Private ReadOnly clients As New List(Of Socket)
     Private ReadOnly random As New Random()
 
+    ''' <summary>The remote console links open now.</summary>
+    Public ReadOnly Property OpenLinks As Integer
+        Get
+            SyncLock clients
+                Return clients.Count
+            End SyncLock
+        End Get
+    End Property
+
     ''' <summary>Reads the starting state: a record a line, # starts a comment.</summary>
     Public Sub Load(ByVal file As String)
         For Each line As String In IO.File.ReadAllLines(file)
@@ -78,6 +87,8 @@ Public Class Server
                         .Deaths = CInt(a(4)), .Ping = CInt(a(5)), .Address = a(6), .Hash = a(7), .Name = String.Join(" ", a, 8, a.Length - 8)})
                 ' chat NAME CHANNEL TEXT
                 Case "chat" : Say(a(0), a(1), String.Join(" ", a, 2, a.Length - 2))
+                Case "ipban" : IPBans.Add(New String() {a(0), a(1)})
+                Case "keyban" : KeyBans.Add(New String() {a(0), a(1)})
                 Case Else : Throw New InvalidDataException("unknown record: " & line)
             End Select
         Next
