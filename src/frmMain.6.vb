@@ -267,6 +267,7 @@ Partial Public Class frmMain
             btnRestartMap.Enabled = TrueStatement
             btnAddMap.Enabled = TrueStatement
             btnRemoveMap.Enabled = TrueStatement
+            btnLoadMaplist.Enabled = TrueStatement
             btnSaveMapList.Enabled = TrueStatement
             btnKickPlayer.Enabled = TrueStatement
             btnBanIP.Enabled = TrueStatement

@@ -235,7 +235,7 @@ theerror:
       Write(2, NumMaps)
       Dim temp1 As Short
       For temp1 = 1 To NumMaps
-         Write(2, "mapList.append " & MapInfo(temp1, 1) & " " & MapInfo(temp1, 2) & " 32")
+         Write(2, "mapList.append " & MapInfo(temp1, 2) & " " & MapInfo(temp1, 3))
         Next temp1
         FileClose(2)
       MsgBox("Current Map List saved to maplist.con", MsgBoxStyle.Information, "Battlefield 2 RCON")
