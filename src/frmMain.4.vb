@@ -367,6 +367,7 @@ ErrHndlr:
         If BF2CCMsg = Read Then
             SaveProfiles()
             MsgBox("ModManager is not installed on this server. Query Mode has been changed to Gamespy from now on.", MsgBoxStyle.Information, "Battlefield 2 RCON")
+            BF2CCMsg = False
         End If
     End Sub
 #End Region

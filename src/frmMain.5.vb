@@ -219,8 +219,9 @@ errcatch:
         ' Array.Clear sets entries to Nothing, which VB compares equal to "" in the fill-in step.
         ' Fields not found in this run therefore count as missing.
         Array.Clear(PlayerInfo, 0, PlayerInfo.Length)
+        NumPlayers = 0
         CommandResult = Send("exec admin.listplayers")
-        If CommandResult <> vbNullString Then
+        If CommandResult IsNot Nothing Then
             Timedout = False
             tmrTimeout.Enabled = True
             ' Id:, " - " and ip: each have their own cursor, and the loop stops as soon as any of
@@ -421,7 +422,7 @@ errcatch:
             EnableDisable(2)
             Exit Sub
         End If
-' An empty reply from admin.listplayers skips the If block and falls through to here, so it
+' A failed admin.listplayers (no reply) skips the If block and falls through to here, so it
 ' reports the same message as a runtime error.
 errcatch:
         lblConnState.Text = "Connected"

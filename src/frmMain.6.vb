@@ -466,7 +466,7 @@ errorhandler:
                     For l = 1 To NumPlayers
                         ' Players are matched by name in column 1, and the kick goes out by the
                         ' server ID in column 0.
-                        If PlayerInfo(l, 1) = AxisGrid(AxisGrid.CurrentCell.RowNumber, 1) Then
+                        If PlayerInfo(l, 1) = AxisGrid(i, 1) Then
 
                             ' The reason is appended straight after the player name, so the caller
                             ' has to supply any leading space or separator.
@@ -485,7 +485,7 @@ errorhandler:
             For i = 0 To (AlliedDT.Rows.Count - 1)
                 If AlliedGrid(i, 0) = True Then
                     For l = 1 To NumPlayers
-                        If PlayerInfo(l, 1) = AlliedGrid(AlliedGrid.CurrentCell.RowNumber, 1) Then
+                        If PlayerInfo(l, 1) = AlliedGrid(i, 1) Then
                             If Not Message = "" Then
                                 CommandResult = Send("exec game.sayall " + Chr(34) + _
                                     " Kicked player " + PlayerInfo(l, 1) + Message + Chr(34))
@@ -554,7 +554,7 @@ errorhandler:
                 EnableDisable(1)
 
                 If Not Message = "" Then ' if theres a reason then send it out before banning IP
-                    CommandResult = Send("game.sayall " + Chr(34) + "Banned player " + PlayerInfo(n, 1) + "'s I.P Address" + Message + Chr(34))
+                    CommandResult = Send("exec game.sayall " + Chr(34) + "Banned player " + PlayerInfo(n, 1) + "'s I.P Address" + Message + Chr(34))
 
                 End If
 
@@ -613,7 +613,7 @@ errorhandler:
                 EnableDisable(1)
 
                 If Not Message = "" Then ' if theres a reason then send it out before banning the key
-                    CommandResult = Send("game.sayall " + Chr(34) + "Banned player " + PlayerInfo(n, 1) + "'s CD Key" + Message + Chr(34))
+                    CommandResult = Send("exec game.sayall " + Chr(34) + "Banned player " + PlayerInfo(n, 1) + "'s CD Key" + Message + Chr(34))
 
                 End If
 

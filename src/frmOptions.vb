@@ -153,10 +153,11 @@ LoadError:
         If System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory & "\settings\settings.con") Then
             FileOpen(8, System.IO.Directory.GetCurrentDirectory & "\settings\settings.con", OpenMode.Input)
             If System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory & "\settings\" & frmMain.GlobalForm.cboServers.Text & ".con") Then
-                ' LastServer is read only when a profile file named after the current server box
+                ' LastServer is kept only when a profile file named after the current server box
                 ' text exists under settings.
                 Input(8, frmMain.GlobalForm.LastServer)
             Else
+                Input(8, frmMain.GlobalForm.LastServer)
                 frmMain.GlobalForm.LastServer = "Enter Profile Name"
             End If
             Input(8, frmMain.GlobalForm.banPerm)

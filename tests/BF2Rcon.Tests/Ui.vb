@@ -91,18 +91,23 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Shows the tab that holds the control.</summary>
+    Public Sub ShowTab(ByVal control As Control)
+        Do Until control Is Nothing
+            If TypeOf control Is TabPage Then Main().Tabs.SelectedTab = CType(control, TabPage)
+            control = control.Parent
+        Loop
+    End Sub
+
     ''' <summary>Shows the tab that holds the button, then presses it.</summary>
     Public Sub Press(ByVal button As Button)
-        Dim c As Control = button
-        Do Until c Is Nothing
-            If TypeOf c Is TabPage Then Main().Tabs.SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        Loop
+        ShowTab(button)
         button.PerformClick()
     End Sub
 
     ''' <summary>Clicks a cell of a grid: the current cell moves there, then the mouse is released.</summary>
     Public Sub ClickRow(ByVal grid As DataGrid, ByVal row As Integer, Optional ByVal column As Integer = 1)
+        ShowTab(grid)
         grid.CurrentCell = New DataGridCell(row, column)
         GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
@@ -132,13 +137,14 @@ Public Module Ui
     End Function
 
     ''' <summary>Fills the Connect tab with the server's details and presses Connect, after a
-    ''' Disconnect when a link is open. Auto refresh is off unless asked for. Returns the
-    ''' messages shown.</summary>
+    ''' Disconnect when a link is open. The query method is ModManager, as Options sets it, and
+    ''' auto refresh is off unless asked for. Returns the messages shown.</summary>
     Public Function Connect(ByVal server As Server, Optional ByVal pass As String = Password, Optional ByVal autoRefresh As Boolean = False) As List(Of String)
         Dim f As frmMain = Main()
         Return Answer(Sub()
                           If f.btnConnect.Text = "Disconnect" Then Press(f.btnConnect)
                           f.AutoRefresh = autoRefresh
+                          f.UseBF2CC = True
                           f.cboServers.Text = "Local"
                           f.txtIPAddress.Text = "127.0.0.1"
                           f.txtPort.Text = CStr(server.Port)
