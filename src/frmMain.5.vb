@@ -530,7 +530,7 @@ errcatch:
         lblConnState.Text = "Getting Ban List"
         'Gets IP Bans
         CommandResult = Send("exec admin.listbannedaddresses")
-        If CommandResult = "" Then 'Call Failed
+        If CommandResult Is Nothing Then 'Call Failed
             EnableDisable(2)
             lblConnState.Text = "Connected"
             Exit Sub

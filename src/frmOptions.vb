@@ -123,6 +123,7 @@ SaveError:
                 Input(1, KeyBanReason)
                 TimeVar = frmMain.GlobalForm.Send("exec admin.addKeyToBanList " & Trim(KeyBanKey) & " " & KeyBanReason)
             Next I
+            FileClose(1)
             frmMain.GlobalForm.ShowBanList()
         End If
         Exit Sub
@@ -132,8 +133,8 @@ LoadError:
     End Sub
 
     ''' <summary>
-    ''' A checked button turns auto refresh off; frmOptions_Load sets only the colour and text from
-    ''' AutoRefresh, not Checked.
+    ''' A checked button turns auto refresh off; frmOptions_Load sets the colour, the text and Checked
+    ''' from AutoRefresh.
     ''' </summary>
     Private Sub chkAutoRefresh_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAutoRefresh.CheckedChanged
         Dim mode As Boolean = True
@@ -186,5 +187,6 @@ LoadError:
             chkAutoRefresh.BackColor = Color.DarkRed
             chkAutoRefresh.Text = "Refresh Players"
         End If
+        chkAutoRefresh.Checked = Not frmMain.GlobalForm.AutoRefresh
     End Sub
 End Class

@@ -14,7 +14,7 @@ Public Module Ui
 
     Public Function Main() As frmMain
         If program Is Nothing Then
-            Folder = Path.Combine(Path.GetTempPath(), "bf2rcon-tests-" & Guid.NewGuid().ToString("N"))
+            If Folder Is Nothing Then Folder = Path.Combine(Path.GetTempPath(), "bf2rcon-tests-" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(Folder)
             Directory.SetCurrentDirectory(Folder)
             Dim t As New Thread(Sub() BF2_Rcon.My.MyApplication.Main(New String() {}))
@@ -25,6 +25,10 @@ Public Module Ui
                 Thread.Sleep(50)
             Loop
             program = CType(Application.OpenForms(0), frmMain)
+            ' Load is over when its last step has bound the key ban grid.
+            Do Until program.KeyBanGrid.DataSource IsNot Nothing
+                Thread.Sleep(50)
+            Loop
         End If
         Return program
     End Function
@@ -152,6 +156,21 @@ Public Module Ui
                           f.txtPassword.Text = pass
                           Press(f.btnConnect)
                       End Sub)
+    End Function
+
+    ''' <summary>Runs the program in a process of its own, in the folder, through Driver; returns
+    ''' what it printed.</summary>
+    Public Function StartProcess(ByVal folder As String, ByVal ParamArray args As String()) As String
+        Dim info As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BF2Rcon.Tests.exe") & """ """ & folder & """ " & String.Join(" ", args))
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        info.RedirectStandardError = True
+        Using child As Diagnostics.Process = Diagnostics.Process.Start(info)
+            Dim output As String = child.StandardOutput.ReadToEnd()
+            Assert.True(child.WaitForExit(60000))
+            Assert.True(0 = child.ExitCode, child.StandardError.ReadToEnd())
+            Return output
+        End Using
     End Function
 
     ''' <summary>Waits on the program's thread, letting its timers run, until the test holds.</summary>
