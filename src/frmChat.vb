@@ -62,9 +62,9 @@ Partial Public Class frmChat
             ChatInfo(z, 5) = chatdata(y + 5)
 
             y = y + 7
-            ' Stops once fewer than eight fields remain after y. y is then reused as the last
+            ' Stops once fewer than seven fields remain from y. y is then reused as the last
             ' filled row index for the display loop below.
-            If (y + 7) > (chatdata.Length - 1) Then
+            If (y + 6) > (chatdata.Length - 1) Then
                 y = z
                 Exit For
             End If

@@ -1,0 +1,60 @@
+Public Class ChatTests
+    Private ReadOnly f As frmMain = Ui.Main()
+
+    Private Function OpenChat() As frmChat
+        Dim chat As frmChat = Nothing
+        Ui.Run(Sub()
+                   Ui.Press(f.btnSayAll)
+                   chat = Application.OpenForms.OfType(Of frmChat)().Single()
+               End Sub)
+        Return chat
+    End Function
+
+    Private Function Lines(ByVal chat As frmChat) As String()
+        Dim result As String() = Nothing
+        Ui.Run(Sub() result = chat.txtChat.Text.Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries))
+        Return result
+    End Function
+
+    <Fact>
+    Public Sub ChatShowsTheBufferAndSaysAll()
+        Dim server As Server = Ui.StartServer()
+        Ui.Connect(server)
+        Dim chat As frmChat = OpenChat()
+        Dim time As String = server.Chat(0)(2)
+        Assert.Equal({time & " (GLOBAL) IRON:  gg all", time & " (TEAM) HAWK:  need a medic at the bridge", time & " (SQUAD) LOTUS:  on my way"}, Lines(chat))
+
+        Ui.Run(Sub()
+                   chat.txtChatSend.Text = "hello ""all"""
+                   Ui.Press(chat, "Say All")
+               End Sub)
+        Assert.EndsWith("(GLOBAL) ADMIN:  ADMIN: hello 'all'", Lines(chat).Last())
+
+        SyncLock server
+            server.Execute("exec game.sayall ""restart soon""")
+        End SyncLock
+        Ui.Run(Sub() Ui.Press(chat, "Refresh"))
+        Assert.EndsWith("ADMIN:  restart soon", Lines(chat).Last())
+        SyncLock server
+            server.Execute("exec game.sayall ""last round""")
+        End SyncLock
+        Ui.Run(Sub() chat.tmrChatUpdate.Interval = 300)
+        Ui.WaitFor(Function() chat.txtChat.Text.Contains("last round"))
+
+        Ui.Run(Sub()
+                   f.AutoRefresh = True
+                   Ui.Press(chat, "Close")
+                   Assert.True(f.tmrPlayerUpdate.Enabled)
+                   f.AutoRefresh = False
+                   f.tmrPlayerUpdate.Enabled = False
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutModManagerTheChatSaysItCannotBeShown()
+        Ui.Connect(Ui.StartServer(modManager:=False))
+        Dim chat As frmChat = OpenChat()
+        Assert.Equal({"Cannot Show InGame Chat as ModManager is not installed on this server!"}, Lines(chat))
+        Ui.Run(Sub() Ui.Press(chat, "Close"))
+    End Sub
+End Class
