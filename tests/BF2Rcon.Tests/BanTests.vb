@@ -5,17 +5,7 @@ Public Class BanTests
 
     Public Sub New()
         Ui.Connect(server)
-        SetOptions(Sub(o) o.radbanPerm.Checked = True)
-    End Sub
-
-    ''' <summary>Opens Options from the main window, makes the changes and closes it.</summary>
-    Private Sub SetOptions(ByVal change As Action(Of frmOptions))
-        Ui.Run(Sub()
-                   Ui.Press(f.btnOptions)
-                   Dim options As frmOptions = Application.OpenForms.OfType(Of frmOptions)().Single()
-                   change(options)
-                   Ui.Press(options, "Close")
-               End Sub)
+        Ui.SetOptions(Sub(o) o.radbanPerm.Checked = True)
     End Sub
 
     Private Function Shown(ByVal grid As DataGrid) As List(Of String())
@@ -54,7 +44,7 @@ Public Class BanTests
                    Ui.Press(f.btnAddKeyBan)
                End Sub)
         Assert.Contains({Key, "perm"}, Shown(f.KeyBanGrid))
-        SetOptions(Sub(o) o.radBanRound.Checked = True)
+        Ui.SetOptions(Sub(o) o.radBanRound.Checked = True)
         Ui.Run(Sub()
                    f.txtAddIPBan.Text = "10.7.7.7"
                    Ui.Press(f.btnAddIPBan)
@@ -95,7 +85,7 @@ Public Class BanTests
     <Fact>
     Public Sub OptionsTakeEffectOnCloseAndAreShownAgain()
         Dim refresh As Boolean = f.AutoRefresh
-        SetOptions(Sub(o)
+        Ui.SetOptions(Sub(o)
                        o.radTimeBan.Checked = True
                        o.txtBanTime.Text = "900"
                        o.radGS.Checked = True
@@ -108,7 +98,7 @@ Public Class BanTests
         Dim saved As String = File.ReadAllText(Path.Combine(Ui.Folder, "settings", "settings.con"))
         Assert.EndsWith(",#FALSE#,#TRUE#,""900"",#FALSE#," & If(refresh, "#FALSE#", "#TRUE#") & ",#FALSE#", saved.TrimEnd().TrimEnd(","c))
         Assert.Equal({"False", "False", "True", "900", CStr(Not refresh), "False"}, Ui.StartProcess(Ui.Folder, "show").Split(ControlChars.Lf)(0).Split("|"c).Skip(5))
-        SetOptions(Sub(o)
+        Ui.SetOptions(Sub(o)
                        Assert.True(o.radTimeBan.Checked)
                        Assert.Equal("900", o.txtBanTime.Text)
                        Assert.True(o.radGS.Checked)

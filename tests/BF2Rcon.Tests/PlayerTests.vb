@@ -76,13 +76,10 @@ Public Class PlayerTests
     Public Sub BanIPAndBanKeyUseTheBanLengthFromOptions()
         Dim server As Server = Ui.StartServer()
         Ui.Connect(server)
-        Ui.Run(Sub()
-                   Ui.Press(f.btnOptions)
-                   Dim options As frmOptions = Application.OpenForms.OfType(Of frmOptions)().Single()
-                   options.radTimeBan.Checked = True
-                   options.txtBanTime.Text = "600"
-                   Ui.Press(options, "Close")
-               End Sub)
+        Ui.SetOptions(Sub(o)
+                          o.radTimeBan.Checked = True
+                          o.txtBanTime.Text = "600"
+                      End Sub)
         Assert.Equal({"Are you sure you want to Ban Red Fox?"}, Ui.Answer(Sub()
                                                                             Tick(f.AxisGrid, "Red Fox")
                                                                             f.MenuItem8.PerformClick()

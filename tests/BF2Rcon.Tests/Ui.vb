@@ -158,6 +158,16 @@ Public Module Ui
                       End Sub)
     End Function
 
+    ''' <summary>Opens Options from the main window, makes the changes and closes it.</summary>
+    Public Sub SetOptions(ByVal change As Action(Of frmOptions))
+        Run(Sub()
+                Press(Main().btnOptions)
+                Dim options As frmOptions = Application.OpenForms.OfType(Of frmOptions)().Single()
+                change(options)
+                Press(options, "Close")
+            End Sub)
+    End Sub
+
     ''' <summary>Runs the program in a process of its own, in the folder, through Driver; returns
     ''' what it printed. The exit code is not read: Mono's Windows Forms may fail in a finalizer
     ''' while the process ends.</summary>
