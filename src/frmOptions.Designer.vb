@@ -147,8 +147,6 @@ Partial Class frmOptions
         Me.chkAutoRefresh.Appearance = System.Windows.Forms.Appearance.Button
         Me.chkAutoRefresh.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.chkAutoRefresh.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.chkAutoRefresh.Checked = True
-        Me.chkAutoRefresh.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkAutoRefresh.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.chkAutoRefresh.Font = New System.Drawing.Font("Verdana", 8.0!)
         Me.chkAutoRefresh.ForeColor = System.Drawing.Color.White
