@@ -684,15 +684,16 @@ errcatch:
     End Sub
     Public Sub ShowModManager()
         'Shows ModManager's kick words and ban words in the console
-        CommandResult = Send("kicker listKickWords")
-        txtConsole.Text = txtConsole.Text & "Kick Words:" & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
-        CommandResult = Send("kicker listBanWords")
-        txtConsole.Text = txtConsole.Text & "Ban Words:" & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
+        ShowInConsole("Kick Words:", "kicker listKickWords")
+        ShowInConsole("Ban Words:", "kicker listBanWords")
     End Sub
     Public Sub ShowMsgs()
         'Shows ModManager's timed messages in the console
-        CommandResult = Send("announcer listTimed")
-        txtConsole.Text = txtConsole.Text & "Timed Messages:" & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
+        ShowInConsole("Timed Messages:", "announcer listTimed")
+    End Sub
+    Private Sub ShowInConsole(ByVal Title As String, ByVal cmd As String)
+        CommandResult = Send(cmd)
+        txtConsole.Text = txtConsole.Text & Title & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
     End Sub
 
 End Class
