@@ -8,12 +8,6 @@ Public Class BanTests
         Ui.SetOptions(Sub(o) o.radbanPerm.Checked = True)
     End Sub
 
-    Private Function Shown(ByVal grid As DataGrid) As List(Of String())
-        Dim result As List(Of String()) = Nothing
-        Ui.Run(Sub() result = Ui.Rows(grid))
-        Return result
-    End Function
-
     <Fact>
     Public Sub RefreshListsTheServersBans()
         SyncLock server
@@ -24,8 +18,8 @@ Public Class BanTests
                    f.Tabs.SelectedTab = f.BanTab
                    Ui.Press(f.btnRefresh)
                End Sub)
-        Assert.Equal({"10.0.0.99 perm", "10.5.5.5 round"}, Shown(f.IPBanGrid).Select(Function(r) String.Join(" ", r)))
-        Assert.Empty(Shown(f.KeyBanGrid))
+        Assert.Equal({"10.0.0.99 perm", "10.5.5.5 round"}, Ui.Shown(f.IPBanGrid).Select(Function(r) String.Join(" ", r)))
+        Assert.Empty(Ui.Shown(f.KeyBanGrid))
     End Sub
 
     <Fact>
@@ -43,14 +37,14 @@ Public Class BanTests
                    f.txtAddKeyBan.Text = Key
                    Ui.Press(f.btnAddKeyBan)
                End Sub)
-        Assert.Contains({Key, "perm"}, Shown(f.KeyBanGrid))
+        Assert.Contains({Key, "perm"}, Ui.Shown(f.KeyBanGrid))
         Ui.SetOptions(Sub(o) o.radBanRound.Checked = True)
         Ui.Run(Sub()
                    f.txtAddIPBan.Text = "10.7.7.7"
                    Ui.Press(f.btnAddIPBan)
                End Sub)
         Assert.Equal({"10.7.7.7", "round"}, server.IPBans.Single())
-        Assert.Equal({"10.7.7.7", "round"}, Shown(f.IPBanGrid).Single())
+        Assert.Equal({"10.7.7.7", "round"}, Ui.Shown(f.IPBanGrid).Single())
     End Sub
 
     <Fact>
@@ -61,14 +55,14 @@ Public Class BanTests
                    Ui.Press(f.btnRemoveIP)
                End Sub)
         Assert.Empty(server.IPBans)
-        Assert.Empty(Shown(f.IPBanGrid))
+        Assert.Empty(Ui.Shown(f.IPBanGrid))
         Assert.Equal({"Please Select a Key Hash to remove first."}, Ui.Answer(Sub() Ui.Press(f.btnRemoveKey)))
         Ui.Run(Sub()
                    Ui.ClickRow(f.KeyBanGrid, 0)
                    Ui.Press(f.btnRemoveKey)
                End Sub)
         Assert.Empty(server.KeyBans)
-        Assert.Empty(Shown(f.KeyBanGrid))
+        Assert.Empty(Ui.Shown(f.KeyBanGrid))
     End Sub
 
     <Fact>
@@ -78,8 +72,8 @@ Public Class BanTests
         Ui.Answer(Sub() Ui.Press(f.btnClearBanlists), "Yes")
         Assert.Empty(server.IPBans)
         Assert.Empty(server.KeyBans)
-        Assert.Empty(Shown(f.IPBanGrid))
-        Assert.Empty(Shown(f.KeyBanGrid))
+        Assert.Empty(Ui.Shown(f.IPBanGrid))
+        Assert.Empty(Ui.Shown(f.KeyBanGrid))
     End Sub
 
     <Fact>
@@ -123,7 +117,7 @@ Public Class BanTests
         Ui.Answer(Sub() Ui.Press(options, "Load Ban List"), "Yes")
         Assert.Equal({"10.0.0.99", "perm"}, server.IPBans.Single())
         Assert.Equal({"99999999999999999999999999999999", "round"}, server.KeyBans.Single())
-        Assert.Equal({"10.0.0.99", "perm"}, Shown(f.IPBanGrid).Single())
+        Assert.Equal({"10.0.0.99", "perm"}, Ui.Shown(f.IPBanGrid).Single())
         Ui.Run(Sub() Ui.Press(options, "Close"))
         Assert.True(options.IsDisposed)
     End Sub

@@ -6,12 +6,6 @@ Public Class MapTests
         Ui.Connect(server)
     End Sub
 
-    Private Function Marks() As String()
-        Dim result As String() = Nothing
-        Ui.Run(Sub() result = Ui.Rows(f.MapGrid).Select(Function(r) r(0)).ToArray())
-        Return result
-    End Function
-
     <Fact>
     Public Sub RefreshShowsTheServersCurrentAndNextMaps()
         server.CurrentMap = 3
@@ -20,7 +14,7 @@ Public Class MapTests
                    f.Tabs.SelectedTab = f.MapTab
                    Ui.Press(f.btnRefresh)
                End Sub)
-        Assert.Equal({"", "", "", "Current", "Next"}, Marks())
+        Assert.Equal({"", "", "", "Current", "Next"}, Ui.Column(f.MapGrid, 0))
         Ui.Run(Sub() Assert.Equal({"Next", "4", "strike_at_karkand", "gpm_cq 32"}, Ui.Rows(f.MapGrid)(4)))
     End Sub
 
@@ -35,7 +29,7 @@ Public Class MapTests
         Assert.Equal({"exec admin.nextLevel 2", "exec admin.runNextLevel"}, server.Requests.Skip(server.Requests.Count - 2))
         Assert.Equal(2, server.CurrentMap)
         Ui.WaitFor(Function() Not f.lblMapChanging.Visible)
-        Assert.Equal({"", "", "Current", "Next", ""}, Marks())
+        Assert.Equal({"", "", "Current", "Next", ""}, Ui.Column(f.MapGrid, 0))
         Ui.Run(Sub() Assert.True(f.btnChangeMap.Enabled))
 
         Dim sent As Integer = server.Requests.Count
@@ -50,12 +44,12 @@ Public Class MapTests
                    Ui.Press(f.btnSetNextMap)
                End Sub)
         Assert.Equal(3, server.NextMap)
-        Assert.Equal({"Current", "", "", "Next", ""}, Marks())
+        Assert.Equal({"Current", "", "", "Next", ""}, Ui.Column(f.MapGrid, 0))
 
         Ui.Run(Sub() Ui.Press(f.btnRunNextMap))
         Assert.Equal(3, server.CurrentMap)
         Ui.WaitFor(Function() Not f.lblMapChanging.Visible)
-        Assert.Equal({"", "", "", "Current", "Next"}, Marks())
+        Assert.Equal({"", "", "", "Current", "Next"}, Ui.Column(f.MapGrid, 0))
 
         Assert.Single(Ui.Answer(Sub() Ui.Press(f.btnRestartMap), "No"))
         Assert.Equal(0, server.Restarts)

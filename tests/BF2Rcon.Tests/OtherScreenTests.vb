@@ -16,12 +16,6 @@ Public Class OtherScreenTests
         Return ban
     End Function
 
-    Private Function Axis() As String()
-        Dim result As String() = Nothing
-        Ui.Run(Sub() result = Ui.Rows(f.AxisGrid).Select(Function(r) r(1)).ToArray())
-        Return result
-    End Function
-
     <Fact>
     Public Sub BanPlayerSendsEachMethodsBanAndDropsTheRow()
         Dim server As Server = Ui.StartServer()
@@ -41,7 +35,7 @@ Public Class OtherScreenTests
                        Ui.Press(ban, "Confirm")
                    End Sub)
             Assert.Equal(method.Key.Split("|"c)(1), server.Requests.Last())
-            Assert.DoesNotContain(name, Axis())
+            Assert.DoesNotContain(name, Ui.Column(f.AxisGrid, 1))
             Assert.DoesNotContain(server.Players, Function(p) p.Name = name)
         Next
         Assert.Contains({"10.0.0.11", "round"}, server.IPBans)
@@ -63,7 +57,7 @@ Public Class OtherScreenTests
                End Sub)
         Assert.Equal("banby 8 HeadAdmin round ""for cheating""", server.Requests.Last())
         Assert.Contains({New String("8"c, 32), "round"}, server.KeyBans)
-        Assert.DoesNotContain("Cheater", Axis())
+        Assert.DoesNotContain("Cheater", Ui.Column(f.AxisGrid, 1))
     End Sub
 
     <Fact>

@@ -5,12 +5,6 @@ Public Class PlayerTests
         Ui.ClickRow(grid, Ui.RowOf(grid, name))
     End Sub
 
-    Private Function Team(ByVal grid As DataGrid) As String()
-        Dim result As String() = Nothing
-        Ui.Run(Sub() result = Ui.Rows(grid).Select(Function(r) r(1)).ToArray())
-        Return result
-    End Function
-
     Private Function Said(ByVal server As Server) As String
         Return server.Chat.Last()(3)
     End Function
@@ -54,7 +48,7 @@ Public Class PlayerTests
                    Tick(f.AxisGrid, "Lotus")
                    Ui.Press(f.btnKickPlayer)
                End Sub)
-        Assert.Equal({"Red Fox"}, Team(f.AxisGrid))
+        Assert.Equal({"Red Fox"}, Ui.Column(f.AxisGrid, 1))
         Assert.DoesNotContain(server.Players, Function(p) p.Name = "Iron" OrElse p.Name = "Lotus")
 
         Ui.Run(Sub()
@@ -67,7 +61,7 @@ Public Class PlayerTests
                       f.MenuItem7.PerformClick()
                   End Sub, "=spawn killing")
         Assert.Equal(" Kicked player Maverick spawn killing", Said(server))
-        Assert.Equal({"Bravo Six"}, Team(f.AlliedGrid))
+        Assert.Equal({"Bravo Six"}, Ui.Column(f.AlliedGrid, 1))
 
         Assert.Equal({"Please Select a Player."}, Ui.Answer(Sub() Ui.Press(f.btnKickPlayer)))
     End Sub
@@ -86,16 +80,16 @@ Public Class PlayerTests
                                                                         End Sub, "Yes"))
         Assert.Equal("Banned player Red Fox's I.P Address for Team killing", Said(server))
         Assert.Contains(server.IPBans, Function(b) b(0) = "10.0.0.11" AndAlso b(1) = "600")
-        Assert.Equal({"Iron", "Lotus"}, Team(f.AxisGrid))
+        Assert.Equal({"Iron", "Lotus"}, Ui.Column(f.AxisGrid, 1))
 
         Ui.Answer(Sub()
                       Tick(f.AlliedGrid, "Hawk")
                       Ui.Press(f.btnBanPlayerKey)
                   End Sub, "No")
-        Assert.Contains("Hawk", Team(f.AlliedGrid))
+        Assert.Contains("Hawk", Ui.Column(f.AlliedGrid, 1))
         Ui.Answer(Sub() Ui.Press(f.btnBanPlayerKey), "Yes")
         Assert.Contains(server.KeyBans, Function(b) b(0) = "44444444444444444444444444444444" AndAlso b(1) = "600")
-        Assert.DoesNotContain("Hawk", Team(f.AlliedGrid))
+        Assert.DoesNotContain("Hawk", Ui.Column(f.AlliedGrid, 1))
 
         Ui.Run(Sub()
                    f.Tabs.SelectedTab = f.BanTab
@@ -128,13 +122,13 @@ Public Class PlayerTests
             {"Hawk 5 2", Sub() f.MenuItem22.PerformClick()}, {"Maverick 6 1", Sub() f.MenuItem20.PerformClick()}}
         For Each move As KeyValuePair(Of String, Action) In moves
             Dim name As String = move.Key.Split(" "c)(0)
-            Dim wasAxis As Boolean = Team(f.AxisGrid).Contains(name)
+            Dim wasAxis As Boolean = Ui.Column(f.AxisGrid, 1).Contains(name)
             Assert.Single(Ui.Answer(Sub()
                                         Tick(If(wasAxis, f.AxisGrid, f.AlliedGrid), name)
                                         move.Value.Invoke()
                                     End Sub))
             Assert.Equal("bf2cc switchplayer " & move.Key.Substring(name.Length + 1), server.Requests.Last(Function(r) r.StartsWith("bf2cc switchplayer")))
-            Assert.Contains(name, Team(If(wasAxis, f.AlliedGrid, f.AxisGrid)))
+            Assert.Contains(name, Ui.Column(If(wasAxis, f.AlliedGrid, f.AxisGrid), 1))
         Next
     End Sub
 
@@ -149,7 +143,7 @@ Public Class PlayerTests
                    f.Tabs.SelectedTab = f.PlayerTab
                    Ui.Press(f.btnRefresh)
                End Sub)
-        Assert.Equal("Newcomer", Team(f.AxisGrid)(0))
+        Assert.Equal("Newcomer", Ui.Column(f.AxisGrid, 1)(0))
 
         Ui.Connect(server, autoRefresh:=True)
         Ui.Run(Sub() f.tmrPlayerUpdate.Interval = 500)
@@ -169,7 +163,7 @@ Public Class PlayerTests
                    Tick(f.AxisGrid, "Iron")
                    Ui.Press(f.btnKickPlayer)
                End Sub)
-        Assert.Empty(Team(f.AxisGrid))
-        Assert.Empty(Team(f.AlliedGrid))
+        Assert.Empty(Ui.Column(f.AxisGrid, 1))
+        Assert.Empty(Ui.Column(f.AlliedGrid, 1))
     End Sub
 End Class

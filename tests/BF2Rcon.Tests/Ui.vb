@@ -127,6 +127,18 @@ Public Module Ui
         Return result
     End Function
 
+    ''' <summary>The grid's rows as shown, read on the program's thread.</summary>
+    Public Function Shown(ByVal grid As DataGrid) As List(Of String())
+        Dim result As List(Of String()) = Nothing
+        Run(Sub() result = Rows(grid))
+        Return result
+    End Function
+
+    ''' <summary>One column of the grid as shown, read on the program's thread.</summary>
+    Public Function Column(ByVal grid As DataGrid, ByVal index As Integer) As String()
+        Return Shown(grid).Select(Function(r) r(index)).ToArray()
+    End Function
+
     ''' <summary>The row of the grid that shows this player.</summary>
     Public Function RowOf(ByVal grid As DataGrid, ByVal name As String) As Integer
         Return Rows(grid).FindIndex(Function(r) r(1) = name)
