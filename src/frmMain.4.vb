@@ -78,6 +78,7 @@ Partial Public Class frmMain
         ' Timedout is cleared and the timeout timer restarted before each wait. The loop ends only
         ' when data arrives or Timedout becomes True.
         Timedout = False
+        tmrTimeout.Enabled = False
         tmrTimeout.Enabled = True
         Do Until Winsock.Available <> 0
             Application.DoEvents()
@@ -93,6 +94,7 @@ Partial Public Class frmMain
         ' The read phase gets its own full timeout, not what is left from waiting for the first
         ' byte.
         Timedout = False
+        tmrTimeout.Enabled = False
         tmrTimeout.Enabled = True
         Do
             Application.DoEvents()
@@ -182,6 +184,7 @@ Partial Public Class frmMain
         ReDim Buffer(255)
         If Winsock.Connected Then
             Timedout = False
+            tmrTimeout.Enabled = False
             tmrTimeout.Enabled = True
 
             Do
@@ -199,6 +202,7 @@ Partial Public Class frmMain
                 End While
 
                 Timedout = False
+                tmrTimeout.Enabled = False
                 tmrTimeout.Enabled = True
                 Do
                     Application.DoEvents()
@@ -267,6 +271,7 @@ Partial Public Class frmMain
             Return "FAILED"
         End Try
         Timedout = False
+        tmrTimeout.Enabled = False
         tmrTimeout.Enabled = True
         While Gamespy.Available = 0
             Application.DoEvents()
@@ -276,6 +281,7 @@ Partial Public Class frmMain
         End While
         ToSplit = ""
         Timedout = False
+        tmrTimeout.Enabled = False
         tmrTimeout.Enabled = True
         Do
             Application.DoEvents()

@@ -94,6 +94,7 @@ Partial Public Class frmMain
         End If
 
         Timedout = False
+        tmrTimeout.Enabled = False
         tmrTimeout.Enabled = True
         ' Quoted names and "gpm" modes use separate cursors and are paired by order of appearance.
         ' The loop ends when either runs out. If a closing quote or newline is missing, that
@@ -223,6 +224,7 @@ errcatch:
         CommandResult = Send("exec admin.listplayers")
         If CommandResult IsNot Nothing Then
             Timedout = False
+            tmrTimeout.Enabled = False
             tmrTimeout.Enabled = True
             ' Id:, " - " and ip: each have their own cursor, and the loop stops as soon as any of
             ' them runs out. hash: is not part of the stop test.
@@ -297,6 +299,7 @@ errcatch:
                 StartPosTeam = StartPosTeam + 2
                 j = 0
                 Timedout = False
+                tmrTimeout.Enabled = False
                 tmrTimeout.Enabled = True
                 ' j only advances when the current query name matches a listed player. If it
                 ' matches none, no cursor moves and only the timeout ends this loop, keeping the
@@ -536,6 +539,7 @@ errcatch:
             Exit Sub
         End If
         Timedout = False
+        tmrTimeout.Enabled = False
         tmrTimeout.Enabled = True
 
         ' CountPosIP and CountPosIPOver start at 0, so the loop body runs at least once.

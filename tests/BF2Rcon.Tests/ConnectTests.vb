@@ -84,4 +84,25 @@ Public Class ConnectTests
         Assert.Equal(2, server.Requests.Where(Function(r) r.StartsWith("login")).Count())
         Assert.Contains("Disconnected, Retrying Connection...", File.ReadAllText(Path.Combine(Ui.Folder, "settings", "rcon.log")))
     End Sub
+
+    <Fact>
+    Public Sub EachReplyWaitGetsTheWholeTimeout()
+        Dim server As Server = Ui.StartServer()
+        Dim f As frmMain = Ui.Main()
+        Ui.Connect(server)
+        Ui.ShortWaits(True)
+        Try
+            Ui.Run(Sub()
+                       f.Tabs.SelectedTab = f.MapTab
+                       Ui.Press(f.btnRefresh)
+                       ' Busy past the timeout that the last reply wait started.
+                       Threading.Thread.Sleep(1200)
+                       Ui.Press(f.btnRefresh)
+                       Assert.Equal(5, Ui.Rows(f.MapGrid).Count)
+                   End Sub)
+        Finally
+            Ui.ShortWaits(False)
+        End Try
+        Assert.Equal(1, server.Requests.Where(Function(r) r.StartsWith("login")).Count())
+    End Sub
 End Class

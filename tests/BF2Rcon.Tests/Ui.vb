@@ -194,6 +194,15 @@ Public Module Ui
         End Using
     End Function
 
+    ''' <summary>Cuts the reply timeout to a second and the wait before a reconnect to 0.3 s, or
+    ''' puts both back to 5 s.</summary>
+    Public Sub ShortWaits(ByVal cut As Boolean)
+        Run(Sub()
+                Main().tmrTimeout.Interval = If(cut, 1000, 5000)
+                Main().Timer1.Interval = If(cut, 300, 5000)
+            End Sub)
+    End Sub
+
     ''' <summary>Waits on the program's thread, letting its timers run, until the test holds.</summary>
     Public Sub WaitFor(ByVal test As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
         Dim limit As Date = Now.AddSeconds(seconds)
