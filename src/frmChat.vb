@@ -12,6 +12,7 @@ Partial Public Class frmChat
 
     Private Sub UpdateChat()
         Result = frmMain.GlobalForm.Send("bf2cc serverchatbuffer")
+        If Result Is Nothing Then Exit Sub
 
         ChatBuffer = System.Text.Encoding.ASCII.GetBytes(Result)
 

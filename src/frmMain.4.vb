@@ -142,6 +142,8 @@ Partial Public Class frmMain
         ' Only a reply starting with "Authentication success" counts as logged in, and only then
         ' are the lists loaded.
         CommandResult = Send(tmpstr)
+        ' No reply: Send or Recieve has already dealt with that (a silent server is reconnected).
+        If CommandResult Is Nothing Then Exit Sub
         If CommandResult.StartsWith("Authentication success") Then
             ConsoleMsg(CommandResult)
             Me.btnConnect.Text = "Disconnect"
@@ -167,7 +169,7 @@ Partial Public Class frmMain
         Try
             Winsock.Send(Buffer)
         Catch ex As Exception
-            Me.lblConnState.Text = "Connected"
+            Me.lblConnState.Text = "Disconnected"
             Exit Function
         End Try
         message = Recieve()

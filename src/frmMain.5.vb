@@ -697,6 +697,7 @@ errcatch:
     End Sub
     Private Sub ShowInConsole(ByVal Title As String, ByVal cmd As String)
         CommandResult = Send(cmd)
+        If CommandResult Is Nothing Then Exit Sub
         txtConsole.Text = txtConsole.Text & Title & vbCrLf & CommandResult.Replace(vbLf, vbCrLf) & vbCrLf
     End Sub
 

@@ -51,6 +51,22 @@ Public Class ChatTests
     End Sub
 
     <Fact>
+    Public Sub WhenTheServerGoesDownTheChatKeepsWhatItShowed()
+        Dim server As Server = Ui.StartServer()
+        Ui.Connect(server)
+        Dim chat As frmChat = OpenChat()
+        server.Stop()
+        Ui.ShortWaits(True)
+        Try
+            Assert.StartsWith("Unable to establish a connection", Ui.Answer(Sub() Ui.Press(chat, "Refresh")).Single())
+        Finally
+            Ui.ShortWaits(False)
+        End Try
+        Assert.Equal(3, Lines(chat).Length)
+        Ui.Run(Sub() Ui.Press(chat, "Close"))
+    End Sub
+
+    <Fact>
     Public Sub WithoutModManagerTheChatSaysItCannotBeShown()
         Ui.Connect(Ui.StartServer(modManager:=False))
         Dim chat As frmChat = OpenChat()

@@ -85,6 +85,40 @@ Public Class ConnectTests
         Assert.Contains("Disconnected, Retrying Connection...", File.ReadAllText(Path.Combine(Ui.Folder, "settings", "rcon.log")))
     End Sub
 
+    ''' <summary>Holds the reply to the first login until the client has given up on it and opened
+    ''' a second link.</summary>
+    Private Class SlowFirstLogin
+        Inherits StringWriter
+        Public Server As Server
+        Private held As Boolean
+
+        Public Overrides Sub WriteLine(ByVal value As String)
+            If held OrElse Not value.StartsWith("> login") Then Return
+            held = True
+            Do Until Server.OpenLinks = 2
+                Threading.Thread.Sleep(10)
+            Loop
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ALoginReplyThatNeverComesIsLoggedInAgain()
+        Dim server As Server = Ui.StartServer()
+        Dim f As frmMain = Ui.Main()
+        server.Log = New SlowFirstLogin With {.Server = server}
+        Ui.ShortWaits(True)
+        Try
+            Assert.Empty(Ui.Connect(server))
+        Finally
+            Ui.ShortWaits(False)
+        End Try
+        Ui.Run(Sub()
+                   Assert.Equal("Connected", f.lblConnState.Text)
+                   Assert.Equal("Disconnect", f.btnConnect.Text)
+               End Sub)
+        Assert.Equal(2, server.Requests.Where(Function(r) r.StartsWith("login")).Count())
+    End Sub
+
     <Fact>
     Public Sub EachReplyWaitGetsTheWholeTimeout()
         Dim server As Server = Ui.StartServer()

@@ -141,5 +141,19 @@ Public Class OtherScreenTests
                    Assert.EndsWith("Timed Messages:" & vbCrLf & "30 300 Visit our forum" & vbCrLf & vbCrLf, f.txtConsole.Text)
                End Sub)
         Assert.Equal({"30 300 Visit our forum"}, server.TimedMessages)
+
+        server.Stop()
+        Ui.ShortWaits(True)
+        Try
+            Assert.StartsWith("Unable to establish a connection", Ui.Answer(Sub()
+                                                                                screen = New frmAddMsg()
+                                                                                screen.Show()
+                                                                                screen.txtEnterAnnouncement.Text = "Server restarts soon"
+                                                                                Ui.Press(screen, "Add")
+                                                                            End Sub).Single())
+        Finally
+            Ui.ShortWaits(False)
+        End Try
+        Ui.Run(Sub() Assert.True(screen.IsDisposed))
     End Sub
 End Class
