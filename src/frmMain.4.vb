@@ -111,6 +111,7 @@ Partial Public Class frmMain
                 iRet = Winsock.Receive(Buffer, 256, 0)
             Catch ex As Exception
                 MsgBox("Connection Read Error: " + ex.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Battlefield 2 RCON")
+                Winsock.Close()
                 Exit Sub
             End Try
             ' Only the iRet bytes actually received are decoded. A blank line (two LFs) ends the
@@ -129,9 +130,9 @@ Partial Public Class frmMain
         ' And send the login command to the server or client
         Dim tmpstr As String = "### Digest seed: "
         ' InStr positions start at 1, so adding the 17-character marker moves CtrlSeq onto the
-        ' first seed character. A marker at 1 puts the seed at 18.
+        ' first seed character. A marker at 1 puts the seed at 18; a missing marker gives 0.
         CtrlSeq = InStr(reply, tmpstr)
-        If CtrlSeq <> -1 Then
+        If CtrlSeq <> 0 Then
             CtrlSeq = CtrlSeq + Len(tmpstr)
             Dim Templong As Short = InStr(CtrlSeq, reply, "\n\n")
             DigestSeed = Mid(reply, CtrlSeq, Templong - CtrlSeq)
@@ -278,6 +279,7 @@ Partial Public Class frmMain
         While Gamespy.Available = 0
             Application.DoEvents()
             If Timedout = Read Then
+                Gamespy.Close()
                 Return "FAILED"
             End If
         End While
@@ -289,6 +291,7 @@ Partial Public Class frmMain
             Application.DoEvents()
             If Timedout = Read Then
                 ConsoleMsg("Unable to Get Whole Query Packet")
+                Gamespy.Close()
                 Return "FAILED"
             End If
             ReDim Buffer(Gamespy.Available)
