@@ -345,8 +345,10 @@ Endcap:
         FileClose(2)
         Exit Sub
 ' If writing the message fails, a generic line is logged in its place, so the message text is
-' lost.
+' lost. If that fails too (no settings folder, say), nothing is logged.
 ErrHndlr:
+        On Error GoTo -1
+        On Error Resume Next
         FileOpen(2, Directory.GetCurrentDirectory & "\settings\rcon.log", OpenMode.Append)
         Write(2, "(" & CurTime & ") " & "Unknown Error Occured!" + ControlChars.CrLf)
         FileClose(2)

@@ -391,6 +391,7 @@ saveerror:
     End Sub
 
    Private Sub btnSaveSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSetup.Click
+      On Error GoTo saveerror
       ' This uses the same file number 2 as the map list save, so that file must be closed before
       ' this one is opened.
       FileSystem.FileOpen(2, GetCurrentDirectory() & "\settings\serversetup.con", OpenMode.Output, OpenAccess.Write)
@@ -421,6 +422,9 @@ saveerror:
       Write(2, txtVehicleSFF.Text)
         FileClose(2)
       MsgBox("Server Setup written to serversetup.con", MsgBoxStyle.Information, "Battlefield 2 RCON")
+        Exit Sub
+saveerror:
+      MsgBox("Unable to save Server Setup", MsgBoxStyle.Exclamation, "Battlefield 2 RCON")
 
     End Sub
 

@@ -34,6 +34,21 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub WithoutTheSettingsFolderSaveSetupSaysSoAndNothingIsLogged()
+        Dim settings As String = Path.Combine(Ui.Folder, "settings")
+        Directory.Move(settings, settings & "-moved")
+        Try
+            Assert.Equal({"Unable to save Server Setup"}, Ui.Answer(Sub() Ui.Press(f.btnSaveSetup)))
+            Ui.Run(Sub()
+                       Ui.Press(f.btnConnect)
+                       Assert.Equal("Disconnected", f.lblConnState.Text)
+                   End Sub)
+        Finally
+            Directory.Move(settings & "-moved", settings)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ConsoleSendsWithSendOrEnterAndShowsTheReply()
         Ui.Run(Sub()
                    f.txtSend.Text = "exec maplist.list"
