@@ -148,10 +148,10 @@ Partial Public Class frmMain
         Next
         'Get Next Map
         CommandResult = Send("exec admin.nextlevel")
-        CountPos = InStr(CommandResult, Chr(10))
-        NextMapName = CommandResult.Substring(0, CountPos - 1)
         'Marks the next map on the datagrid.
         If CommandResult <> "" Then
+            CountPos = InStr(CommandResult, Chr(10))
+            NextMapName = CommandResult.Substring(0, CountPos - 1)
             For i = 1 To ctr
                 If MapInfo(i, 1) = NextMapName Then
                     MapInfo(i, 0) = "Next"
@@ -177,7 +177,9 @@ Partial Public Class frmMain
         Exit Sub
 
 errcatch:
-
+        lblConnState.Text = "Connected"
+        EnableDisable(2)
+        ConsoleMsg("Unable to Get Map List, Unknown Error")
     End Sub
     Public Sub ShowPlayerList()
         On Error GoTo errcatch
@@ -490,7 +492,7 @@ errcatch:
             End If
         Next
         ' Counts are appended to the current label text, which ShowStatus sets to a prefix ending
-        ' in ": " for known team codes. Without that reset, each call adds another number.
+        ' in ": ". Without that reset, each call adds another number.
         lblAlliedPlayers.Text = lblAlliedPlayers.Text & k
         lblAxisPlayers.Text = lblAxisPlayers.Text & j
 
@@ -662,17 +664,20 @@ errcatch:
             NumPlayers = ParsedList(3) 'Total number of players on server
 
             Me.Text = "Battlefield 2 Remote Server Manager - " & Trim(ParsedList(7)) 'Title of form is servername
-            ' Labels are reset only for these codes. For any other code they keep their previous
-            ' text.
+            ' Only these codes get long names; any other code is shown as sent.
             If ParsedList(8) = "CH" Then
                 lblAxisPlayers.Text = "Number of Chinese players: "
             ElseIf ParsedList(8) = "MEC" Then
                 lblAxisPlayers.Text = "Number of MEC players: "
+            Else
+                lblAxisPlayers.Text = "Number of " & ParsedList(8) & " players: "
             End If
 
             lblAxisTickets.Text = "T: " & ParsedList(11)
             If ParsedList(13) = "US" Then
                 lblAlliedPlayers.Text = "Number of US Army players: "
+            Else
+                lblAlliedPlayers.Text = "Number of " & ParsedList(13) & " players: "
             End If
             lblAlliedTickets.Text = "T: " & ParsedList(16)
             EnableDisable(2)

@@ -16,6 +16,19 @@ Public Class MapTests
                End Sub)
         Assert.Equal({"", "", "", "Current", "Next"}, Ui.Column(f.MapGrid, 0))
         Ui.Run(Sub() Assert.Equal({"Next", "4", "strike_at_karkand", "gpm_cq 32"}, Ui.Rows(f.MapGrid)(4)))
+
+        ' A rotation longer than the 30 maps the list holds fails, and says so.
+        SyncLock server
+            For i As Integer = 1 To 26
+                server.Maps.Add({"map" & i, "gpm_cq", "32"})
+            Next
+        End SyncLock
+        Ui.Run(Sub()
+                   Ui.Press(f.btnRefresh)
+                   Assert.Equal("Connected", f.lblConnState.Text)
+                   Assert.True(f.btnRefresh.Enabled)
+               End Sub)
+        Assert.Contains("Unable to Get Map List", File.ReadAllText(Path.Combine(Ui.Folder, "settings", "rcon.log")))
     End Sub
 
     <Fact>
