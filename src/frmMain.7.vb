@@ -372,19 +372,19 @@ Partial Public Class frmMain
 
     Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         Dim Counter As Short
-        ' The array holds six names (indices 0 to 5), so servers.con is read as at most six
-        ' profile entries.
+        ' The array starts with six names (indices 0 to 5) and grows with servers.con.
         Dim ServerList(5) As String
         If MsgBox("Are you sure you want to delete this profile?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Battlefield 2 RCON") = MsgBoxResult.Yes Then
             FileOpen(5, Directory.GetCurrentDirectory & "\settings\servers.con", OpenMode.Input, OpenAccess.Read)
             Counter = 0
             Do Until EOF(5)
+                If Counter > UBound(ServerList) Then ReDim Preserve ServerList(Counter)
                 Input(5, ServerList(Counter))
                 Counter += 1
             Loop
             ' Every entry equal to the chosen profile is blanked, so duplicates are removed too.
             ' Blank entries are left out when the list is rewritten below.
-            For Counter = 0 To 5
+            For Counter = 0 To UBound(ServerList)
                 If ServerList(Counter) = cboServers.Text Then
                     ServerList(Counter) = ""
                 End If
@@ -393,7 +393,7 @@ Partial Public Class frmMain
             ' truncates it.
             FileClose(5)
             FileOpen(6, Directory.GetCurrentDirectory & "\settings\servers.con", OpenMode.Output, OpenAccess.Write)
-            For Counter = 0 To 5
+            For Counter = 0 To UBound(ServerList)
                 If ServerList(Counter) <> "" Then
                     Write(6, ServerList(Counter))
                 End If
@@ -404,7 +404,7 @@ Partial Public Class frmMain
             Kill(Directory.GetCurrentDirectory & "\settings\" & cboServers.Text & ".con")
             cboServers.Items.Clear()
             cboServers.Text = ""
-            For Counter = 0 To 5
+            For Counter = 0 To UBound(ServerList)
                 If ServerList(Counter) <> "" Then
                     cboServers.Items.Add(ServerList(Counter))
                 End If

@@ -32,6 +32,11 @@ Public Class ProfileTests
         Assert.Equal({"Server Profile Updated Successfully."}, Ui.Answer(Sub() Ui.Press(f.btnUpdate)))
         Assert.Equal("""127.0.0.1"",""4711"",""29900"",""pw2"",", Saved("Alpha.con"))
 
+        For Each name As String In {"Charlie", "Delta", "Echo", "Foxtrot", "Golf"}
+            Fill(name, "pw")
+            Ui.Answer(Sub() Ui.Press(f.btnAdd))
+        Next
+        Ui.Run(Sub() f.cboServers.Text = "Alpha")
         Ui.Answer(Sub() Ui.Press(f.btnDel), "No")
         Assert.True(File.Exists(Path.Combine(Ui.Folder, "settings", "Alpha.con")))
         Assert.Equal({"Are you sure you want to delete this profile?", "Server Profile Deleted Successfully."}, Ui.Answer(Sub() Ui.Press(f.btnDel), "Yes"))
@@ -40,7 +45,9 @@ Public Class ProfileTests
         Ui.Run(Sub()
                    Assert.DoesNotContain("Alpha", f.cboServers.Items.Cast(Of String)())
                    Assert.Contains("Bravo", f.cboServers.Items.Cast(Of String)())
+                   Assert.Contains("Golf", f.cboServers.Items.Cast(Of String)())
                End Sub)
+        Assert.Contains("Golf", Saved("servers.con"))
     End Sub
 
     <Theory>
