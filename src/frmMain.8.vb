@@ -166,9 +166,9 @@ theerror:
 
    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Dim reason As String
-        ' If the box is cancelled, InputBox returns an empty string, and the kick still goes ahead
-        ' with a reason of a single space.
+        ' If the box is cancelled, InputBox returns an empty string, and nobody is kicked.
         reason = InputBox("Enter Custom reason:", "Battlefiled 2 RCON")
+        If reason = "" Then Exit Sub
         Kick(" " & reason)
     End Sub
 
@@ -190,8 +190,9 @@ theerror:
 
    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         Dim reason As String
-        ' If the box is cancelled, the reason is empty, and the ban still goes ahead.
+        ' If the box is cancelled, the reason is empty, and nobody is banned.
         reason = InputBox("Enter Custom reason:", "Battlefiled 2 RCON")
+        If reason = "" Then Exit Sub
         BanIP(" " & reason)
     End Sub
 
@@ -213,8 +214,9 @@ theerror:
 
    Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
         Dim reason As String
-        ' If the box is cancelled, the reason is empty, and the ban still goes ahead.
+        ' If the box is cancelled, the reason is empty, and nobody is banned.
         reason = InputBox("Enter Custom reason:", "Battlefiled 2 RCON")
+        If reason = "" Then Exit Sub
         BanKey(" " & reason)
     End Sub
 

@@ -62,6 +62,13 @@ Public Class PlayerTests
                   End Sub, "=spawn killing")
         Assert.Equal(" Kicked player Maverick spawn killing", Said(server))
         Assert.Equal({"Bravo Six"}, Ui.Column(f.AlliedGrid, 1))
+        Ui.Answer(Sub()
+                      Tick(f.AlliedGrid, "Bravo Six")
+                      f.MenuItem7.PerformClick()
+                  End Sub, "Cancel")
+        Assert.Contains(server.Players, Function(p) p.Name = "Bravo Six")
+        Ui.Run(Sub() Ui.Press(f.btnKickPlayer))
+        Assert.Empty(Ui.Column(f.AlliedGrid, 1))
 
         Assert.Equal({"Please Select a Player."}, Ui.Answer(Sub() Ui.Press(f.btnKickPlayer)))
     End Sub
@@ -87,6 +94,10 @@ Public Class PlayerTests
                       Ui.Press(f.btnBanPlayerKey)
                   End Sub, "No")
         Assert.Contains("Hawk", Ui.Column(f.AlliedGrid, 1))
+        For Each custom As MenuItem In {f.MenuItem14, f.MenuItem19}
+            Assert.Empty(Ui.Answer(Sub() custom.PerformClick(), "Cancel", "Yes"))
+            Assert.Contains("Hawk", Ui.Column(f.AlliedGrid, 1))
+        Next
         Ui.Answer(Sub() Ui.Press(f.btnBanPlayerKey), "Yes")
         Assert.Contains(server.KeyBans, Function(b) b(0) = "44444444444444444444444444444444" AndAlso b(1) = "600")
         Assert.DoesNotContain("Hawk", Ui.Column(f.AlliedGrid, 1))

@@ -48,7 +48,7 @@ Public Module Ui
 
     ''' <summary>Runs the action as Run does, and answers each message box that opens meanwhile
     ''' with the next answer given (then OK); an answer "=TEXT" types TEXT into an input box and
-    ''' presses OK. Returns the text of each message box, in order.</summary>
+    ''' presses OK, "Cancel" cancels it. Returns the text of each message box, in order.</summary>
     Public Function Answer(ByVal action As Action, ByVal ParamArray answers As String()) As List(Of String)
         Dim shown As New List(Of String)
         Dim left As New Queue(Of String)(answers)
@@ -76,6 +76,9 @@ Public Module Ui
             ElseIf f.Modal AndAlso input IsNot Nothing AndAlso left.Count > 0 AndAlso left.Peek().StartsWith("=") Then
                 input.Text = left.Dequeue().Substring(1)
                 Press(f, "OK")
+                Exit For
+            ElseIf f.Modal AndAlso input IsNot Nothing AndAlso left.Count > 0 AndAlso left.Peek() = "Cancel" Then
+                Press(f, left.Dequeue())
                 Exit For
             End If
         Next
