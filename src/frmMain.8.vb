@@ -69,7 +69,7 @@ Partial Public Class frmMain
             txtConsole.Text = txtConsole.Text & "Sending Command: " & txtSend.Text & vbCrLf
             Dim tmpstr As String
 
-            tmpstr = CommandResult.Replace(vbLf, vbCrLf)
+            tmpstr = CommandResult.Replace(vbLf, vbCr)
             CommandResult = tmpstr
             tmpstr = CommandResult.Replace(vbCr, vbCrLf)
             CommandResult = tmpstr
