@@ -18,7 +18,7 @@ Partial Public Class frmChat
 
         ' Tabs and carriage returns become "/" so the Split below also cuts on them. The last two
         ' bytes are left as they are.
-        For i As Short = 0 To ChatBuffer.Length - 3
+        For i As Integer = 0 To ChatBuffer.Length - 3
             If ChatBuffer(i) = &H9 Then
                 ChatBuffer(i) = &H2F
             End If
@@ -54,7 +54,12 @@ Partial Public Class frmChat
         For z = 0 To 49
             ' One empty field ahead of a message is skipped.
             If chatdata(y) = "" Then y = y + 1
-
+            ' Stops before a message whose six fields are not all there. y is then the last filled
+            ' row, -1 when there is none.
+            If (y + 5) > (chatdata.Length - 1) Then
+                y = z - 1
+                Exit For
+            End If
             ChatInfo(z, 0) = chatdata(y)
             ChatInfo(z, 1) = chatdata(y + 1)
             ChatInfo(z, 2) = chatdata(y + 2)
@@ -63,9 +68,9 @@ Partial Public Class frmChat
             ChatInfo(z, 5) = chatdata(y + 5)
 
             y = y + 7
-            ' Stops once fewer than seven fields remain from y. y is then reused as the last
-            ' filled row index for the display loop below.
-            If (y + 6) > (chatdata.Length - 1) Then
+            ' Stops once fewer than seven fields remain from y, or after row 49. y is then reused
+            ' as the last filled row index for the display loop below.
+            If (y + 6) > (chatdata.Length - 1) Or z = 49 Then
                 y = z
                 Exit For
             End If
@@ -107,7 +112,7 @@ Partial Public Class frmChat
 
     Private Sub frmChat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Cc As Boolean = True
-        ' Player updates pause while this window is open. btnClose resumes them only when
+        ' Player updates pause while this window is open. Closing it resumes them only when
         ' AutoRefresh is on.
         frmMain.GlobalForm.tmrPlayerUpdate.Enabled = False
         If frmMain.GlobalForm.UseBF2CC = Cc Then
@@ -126,6 +131,16 @@ Partial Public Class frmChat
         End If
         Me.Close()
 
+    End Sub
+
+    ''' <summary>
+    ''' Closing the window by its title bar resumes player updates as btnClose does.
+    ''' </summary>
+    Private Sub frmChat_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Me.tmrChatUpdate.Enabled = False
+        If frmMain.GlobalForm.AutoRefresh = True Then
+            frmMain.GlobalForm.tmrPlayerUpdate.Enabled = True
+        End If
     End Sub
 
     Private Sub tmrChatUpdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrChatUpdate.Tick

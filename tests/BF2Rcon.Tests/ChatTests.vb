@@ -41,13 +41,34 @@ Public Class ChatTests
         Ui.Run(Sub() chat.tmrChatUpdate.Interval = 300)
         Ui.WaitFor(Function() chat.txtChat.Text.Contains("last round"))
 
-        Ui.Run(Sub()
-                   f.AutoRefresh = True
-                   Ui.Press(chat, "Close")
-                   Assert.True(f.tmrPlayerUpdate.Enabled)
-                   f.AutoRefresh = False
-                   f.tmrPlayerUpdate.Enabled = False
-               End Sub)
+        For Each close As Action In {Sub() Ui.Press(chat, "Close"), Sub() chat.Close()}
+            If chat.IsDisposed Then chat = OpenChat()
+            Ui.Run(Sub()
+                       f.AutoRefresh = True
+                       close()
+                       Assert.True(f.tmrPlayerUpdate.Enabled)
+                       f.AutoRefresh = False
+                       f.tmrPlayerUpdate.Enabled = False
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyBufferShowsNothingAndALongOneItsFirstFiftyMessages()
+        Dim server As Server = Ui.StartServer()
+        server.Chat.Clear()
+        Ui.Connect(server)
+        Dim chat As frmChat = OpenChat()
+        Assert.Empty(Lines(chat))
+        SyncLock server
+            For i As Integer = 1 To 55
+                server.Chat.Add({"Iron", "Global", "12:00:00", "message " & i})
+            Next
+        End SyncLock
+        Ui.Run(Sub() Ui.Press(chat, "Refresh"))
+        Assert.Equal(50, Lines(chat).Length)
+        Assert.Equal("12:00:00 (GLOBAL) IRON:  message 50", Lines(chat).Last())
+        Ui.Run(Sub() Ui.Press(chat, "Close"))
     End Sub
 
     <Fact>
