@@ -129,6 +129,7 @@ SaveError:
         Exit Sub
 
 LoadError:
+        FileClose(1)
         MsgBox("Unable to load Ban List", MsgBoxStyle.Exclamation, "Battlefield 2 RCON")
     End Sub
 

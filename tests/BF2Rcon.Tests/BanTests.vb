@@ -118,6 +118,11 @@ Public Class BanTests
         Assert.Equal({"10.0.0.99", "perm"}, server.IPBans.Single())
         Assert.Equal({"99999999999999999999999999999999", "round"}, server.KeyBans.Single())
         Assert.Equal({"10.0.0.99", "perm"}, Ui.Shown(f.IPBanGrid).Single())
+
+        ' A ban list file cut short fails to load, and the next save still works.
+        File.WriteAllText(Path.Combine(Ui.Folder, "settings", "banlist.con"), "2" & vbCrLf & """10.1.1.1"",""perm""" & vbCrLf)
+        Assert.Equal("Unable to load Ban List", Ui.Answer(Sub() Ui.Press(options, "Load Ban List"), "Yes").Last())
+        Assert.Equal({"Ban List saved to banlist.con"}, Ui.Answer(Sub() Ui.Press(options, "Save Ban List")))
         Ui.Run(Sub() Ui.Press(options, "Close"))
         Assert.True(options.IsDisposed)
     End Sub
