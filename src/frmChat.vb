@@ -99,23 +99,21 @@ Partial Public Class frmChat
     End Sub
 
     Private Sub btnChatSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChatSend.Click
-        Dim CC_payed As Boolean = True
         ' Double quotes become single quotes so the text cannot end the quoted sayall argument
         ' early.
         Result = frmMain.GlobalForm.Send("exec game.sayall ""ADMIN: " & txtChatSend.Text.Replace("""", "'") & """")
 
-        If frmMain.GlobalForm.UseBF2CC = CC_payed Then
+        If frmMain.GlobalForm.UseBF2CC = True Then
             UpdateChat()
         End If
 
     End Sub
 
     Private Sub frmChat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Cc As Boolean = True
         ' Player updates pause while this window is open. Closing it resumes them only when
         ' AutoRefresh is on.
         frmMain.GlobalForm.tmrPlayerUpdate.Enabled = False
-        If frmMain.GlobalForm.UseBF2CC = Cc Then
+        If frmMain.GlobalForm.UseBF2CC = True Then
             Me.tmrChatUpdate.Enabled = True
             UpdateChat()
         Else
@@ -124,9 +122,8 @@ Partial Public Class frmChat
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Dim CC_payed As Boolean = True
         Me.tmrChatUpdate.Enabled = False
-        If frmMain.GlobalForm.AutoRefresh = CC_payed Then
+        If frmMain.GlobalForm.AutoRefresh = True Then
             frmMain.GlobalForm.tmrPlayerUpdate.Enabled = True
         End If
         Me.Close()
@@ -152,9 +149,7 @@ Partial Public Class frmChat
     ''' This button's text is "Refresh".
     ''' </summary>
     Private Sub btnWarnPlayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWarnPlayer.Click
-        Dim CC_payed As Boolean = True
-
-        If frmMain.GlobalForm.UseBF2CC = CC_payed Then
+        If frmMain.GlobalForm.UseBF2CC = True Then
             UpdateChat()
         End If
 

@@ -7,16 +7,15 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
    Private Sub btnPlayerInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerInfo.Click
-      Dim temp As Boolean = True
         Dim PlayerInfoFrm As New frmPlayer
         Dim temp1 As Short
         Dim temp2 As Point
 
 
       Dim ID As Short
-      If PlayerSelected = temp Then
+      If PlayerSelected = True Then
          Dim temp3 As Short
-         If AxisorAllied = temp Then
+         If AxisorAllied = True Then
             For temp3 = 1 To NumPlayers
                ' The player is found by comparing names. If names repeat, the last match wins; if
                ' none matches, ID stays 0 and row 0 is shown.
@@ -248,11 +247,9 @@ saveerror:
     End Sub
 
     Private Sub btnRemoveMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveMap.Click
-      Dim temp As Boolean = True
-
         ' This needs both a live connection and a selected map; if either is missing, the same
         ' "select a map" message is shown.
-        If Winsock.Connected = temp And MapSelected = temp Then
+        If Winsock.Connected = True And MapSelected = True Then
             If MsgBox("Are you sure you wish to remove " & (MapGrid(MapGrid.CurrentRowIndex, 2)) & " from the rotation?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Battlefield 2 RCON") = MsgBoxResult.Yes Then
                 ' Column 1 of the selected map row is passed to maplist.remove, while column 2 is
                 ' the name shown in the prompt.
@@ -268,12 +265,11 @@ saveerror:
     End Sub
 
     Private Sub btnLoadMaplist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadMaplist.Click
-      Dim temp As Boolean = True
         Dim value As String
         Dim value1 As Short
         Dim temp1 As Short
 
-        If Winsock.Connected = temp Then
+        If Winsock.Connected = True Then
             If MsgBox("Are you sure you wish to Upload the saved Map List to the Server? this will replace the current Map List.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Battlefield 2 RCON") = MsgBoxResult.Yes Then
                 If File.Exists(GetCurrentDirectory() & "\settings\maplist.con") Then
                     FileSystem.FileOpen(8, GetCurrentDirectory() & "\settings\maplist.con", OpenMode.Input, OpenAccess.Read)
@@ -319,8 +315,6 @@ saveerror:
     End Sub
 
    Private Sub btnApplySetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplySetup.Click
-      Dim temp As Boolean = True
-
         lblConnState.Text = "Updating Setup"
         ' Controls stay disabled from here until EnableDisable(2) below, while the settings are
         ' sent one command at a time.
@@ -328,31 +322,31 @@ saveerror:
         ' Text box values are sent exactly as typed, with no range or number check. Each reply
         ' overwrites CommandResult and none is inspected.
         CommandResult = Send("exec sv.welcomeMessage " & txtWelcomeMessage.Text)
-        If chkBattleRecorder.Checked = temp Then
+        If chkBattleRecorder.Checked = True Then
             CommandResult = Send("exec sv.autoRecord 1")
         Else
             CommandResult = Send("exec sv.autoRecord 0")
         End If
 
-        If chkNoseCam.Checked = temp Then
+        If chkNoseCam.Checked = True Then
             CommandResult = Send("exec sv.allowNoseCam 1")
         Else
             CommandResult = Send("exec sv.allowNoseCam 0")
         End If
 
-        If chkFreeView.Checked = temp Then
+        If chkFreeView.Checked = True Then
             CommandResult = Send("exec sv.allowFreecam 1")
         Else
             CommandResult = Send("exec sv.allowFreecam 0")
         End If
 
-        If chkExternalViews.Checked = temp Then
+        If chkExternalViews.Checked = True Then
             CommandResult = Send("exec sv.allowExternalviews 1")
         Else
             CommandResult = Send("exec sv.allowExternalviews 0")
         End If
 
-        If chkHitIndicator.Checked = temp Then
+        If chkHitIndicator.Checked = True Then
             CommandResult = Send("exec sv.hitIndicator 1")
         Else
             CommandResult = Send("exec sv.hitIndicator 0")
@@ -367,13 +361,13 @@ saveerror:
         CommandResult = Send("exec sv.timeLimit " & txtTimeLimit.Text)
         CommandResult = Send("exec sv.scoreLimit " & txtScoreLimit.Text)
 
-        If chkEnableTKPunish.Checked = temp Then
+        If chkEnableTKPunish.Checked = True Then
             CommandResult = Send("exec sv.tkPunishEnabled 1")
         Else
             CommandResult = Send("exec sv.tkPunishEnabled 0")
         End If
 
-        If chkDefaultPunish.Checked = temp Then
+        If chkDefaultPunish.Checked = True Then
             CommandResult = Send("exec sv.tkPunishByDefault 1")
         Else
             CommandResult = Send("exec sv.tkPunishByDefault 0")
@@ -432,8 +426,7 @@ saveerror:
 
 
     Private Sub btnMovePlayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMovePlayer.Click
-      Dim temp As Boolean = True
-      If PlayerSelected = temp Then
+      If PlayerSelected = True Then
          EnableDisable(1)
          Dim temp1 As Short
          Dim temp2 As Short
@@ -441,7 +434,7 @@ saveerror:
          For temp1 = 0 To (AxisDT.Rows.Count - 1)
             ' Column 0 of each grid is the tick box; every ticked row on both teams is handled,
             ' not just the current cell.
-            If AxisGrid.Item(temp1, 0) = temp Then
+            If AxisGrid.Item(temp1, 0) = True Then
                For temp2 = 1 To NumPlayers
                   ' Players are matched by name, not by ID, so every PlayerInfo row with the
                   ' ticked row's name gets a switchplayer command.
@@ -453,7 +446,7 @@ saveerror:
             End If
          Next temp1
          For temp1 = 0 To (AlliedDT.Rows.Count - 1)
-            If AlliedGrid.Item(temp1, 0) = temp Then
+            If AlliedGrid.Item(temp1, 0) = True Then
                For temp2 = 1 To NumPlayers
                   If PlayerInfo(temp2, 1) = AlliedGrid(temp1, 1) Then
                      CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
@@ -463,11 +456,11 @@ saveerror:
             End If
          Next temp1
 
-         tmrRemovePlayer.Enabled = temp
+         tmrRemovePlayer.Enabled = True
          ' Waits here, pumping Windows messages so the form and tmrRemovePlayer keep running,
          ' until tmrRemovePlayer.Enabled turns False again; the player list is refreshed only
          ' after that.
-         Do While tmrRemovePlayer.Enabled = temp
+         Do While tmrRemovePlayer.Enabled = True
             Application.DoEvents()
          Loop
          ShowPlayerList()
@@ -488,14 +481,13 @@ saveerror:
    ''' either one.
    ''' </summary>
    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
-      Dim temp As Boolean = True
-      If PlayerSelected = temp Then
+      If PlayerSelected = True Then
          EnableDisable(1)
          Dim temp1 As Short
          Dim temp2 As Short
          Dim temp3 As Short
          For temp1 = 0 To (AxisDT.Rows.Count - 1)
-            If AxisGrid.Item(temp1, 0) = temp Then
+            If AxisGrid.Item(temp1, 0) = True Then
                For temp2 = 1 To NumPlayers
                   If PlayerInfo(temp2, 1) = AxisGrid(temp1, 1) Then
                      CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
@@ -505,7 +497,7 @@ saveerror:
             End If
          Next temp1
          For temp1 = 0 To (AlliedDT.Rows.Count - 1)
-            If AlliedGrid.Item(temp1, 0) = temp Then
+            If AlliedGrid.Item(temp1, 0) = True Then
                For temp2 = 1 To NumPlayers
                   If PlayerInfo(temp2, 1) = AlliedGrid(temp1, 1) Then
                      CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
@@ -515,8 +507,8 @@ saveerror:
             End If
          Next temp1
 
-         tmrRemovePlayer.Enabled = temp
-         Do While tmrRemovePlayer.Enabled = temp
+         tmrRemovePlayer.Enabled = True
+         Do While tmrRemovePlayer.Enabled = True
             Application.DoEvents()
          Loop
          ShowPlayerList()

@@ -224,7 +224,6 @@ Partial Public Class frmMain
     ''' 1 disables the command controls and 2 enables them. Any other value changes nothing.
     ''' </summary>
     Public Sub EnableDisable(ByVal pmode As Short)
-        Const TrueStatement As Boolean = True
         If pmode = 1 Then ' disable controls
             btnRefresh.Enabled = False
             tmrPlayerUpdate.Enabled = False
@@ -254,37 +253,37 @@ Partial Public Class frmMain
             btnLoadSetup.Enabled = False
 
         ElseIf pmode = 2 Then ' enable controls
-            btnRefresh.Enabled = TrueStatement
+            btnRefresh.Enabled = True
             ' The player update timer only runs when auto refresh is on.
             If AutoRefresh = True Then
                 tmrPlayerUpdate.Enabled = True
             Else
                 tmrPlayerUpdate.Enabled = False
             End If
-            btnChangeMap.Enabled = TrueStatement
-            btnRunNextMap.Enabled = TrueStatement
-            btnSetNextMap.Enabled = TrueStatement
-            btnRestartMap.Enabled = TrueStatement
-            btnAddMap.Enabled = TrueStatement
-            btnRemoveMap.Enabled = TrueStatement
-            btnLoadMaplist.Enabled = TrueStatement
-            btnSaveMapList.Enabled = TrueStatement
-            btnKickPlayer.Enabled = TrueStatement
-            btnBanIP.Enabled = TrueStatement
-            btnBanPlayerKey.Enabled = TrueStatement
-            btnSayAll.Enabled = TrueStatement
-            btnPlayerInfo.Enabled = TrueStatement
-            btnMovePlayer.Enabled = TrueStatement
-            btnRemoveKey.Enabled = TrueStatement
-            btnRemoveIP.Enabled = TrueStatement
-            btnClearBanlists.Enabled = TrueStatement
-            btnAddKeyBan.Enabled = TrueStatement
-            btnAddIPBan.Enabled = TrueStatement
-            btnSend.Enabled = TrueStatement
+            btnChangeMap.Enabled = True
+            btnRunNextMap.Enabled = True
+            btnSetNextMap.Enabled = True
+            btnRestartMap.Enabled = True
+            btnAddMap.Enabled = True
+            btnRemoveMap.Enabled = True
+            btnLoadMaplist.Enabled = True
+            btnSaveMapList.Enabled = True
+            btnKickPlayer.Enabled = True
+            btnBanIP.Enabled = True
+            btnBanPlayerKey.Enabled = True
+            btnSayAll.Enabled = True
+            btnPlayerInfo.Enabled = True
+            btnMovePlayer.Enabled = True
+            btnRemoveKey.Enabled = True
+            btnRemoveIP.Enabled = True
+            btnClearBanlists.Enabled = True
+            btnAddKeyBan.Enabled = True
+            btnAddIPBan.Enabled = True
+            btnSend.Enabled = True
 
             ' Server Control
-            btnApplySetup.Enabled = TrueStatement
-            btnSaveSetup.Enabled = TrueStatement
+            btnApplySetup.Enabled = True
+            btnSaveSetup.Enabled = True
             ' The load button stays disabled in both modes.
             btnLoadSetup.Enabled = False
         End If

@@ -51,7 +51,6 @@ Partial Public Class frmMain
         Dim reply As String
         ' IPAddress.Parse and CInt throw on malformed text before any socket is opened.
         Dim RemoteHost As New IPEndPoint(IPAddress.Parse(Trim(txtIPAddress.Text)), CInt(Trim(txtPort.Text)))
-        Dim Read As Boolean = True
         Dim password As String
         Dim CtrlSeq As Short
         Dim DigestSeed As String
@@ -82,7 +81,7 @@ Partial Public Class frmMain
         tmrTimeout.Enabled = True
         Do Until Winsock.Available <> 0
             Application.DoEvents()
-            If Timedout = Read Then
+            If Timedout = True Then
                 ConsoleMsg("Authentication timed out")
                 MsgBox("Could not get Welcome Message", MsgBoxStyle.OKOnly + MsgBoxStyle.Information, "Battlefield 2 RCON")
                 Me.lblConnState.Text = "Disconnected"
@@ -98,7 +97,7 @@ Partial Public Class frmMain
         tmrTimeout.Enabled = True
         Do
             Application.DoEvents()
-            If Timedout = Read Then
+            If Timedout = True Then
                 ConsoleMsg("Unable to read Welcome Message")
                 MsgBox("Unable to read Welcome Message.", MsgBoxStyle.OKOnly + MsgBoxStyle.Information, "Battlefield 2 RCON")
                 Me.lblConnState.Text = "Disconnected"
@@ -182,7 +181,6 @@ Partial Public Class frmMain
     ''' chunk are lost. The outer Do runs only once, because Return is inside it.
     ''' </summary>
     Private Function Recieve()
-        Dim Read As Boolean = True
         Dim message As String = Nothing
         ReDim Buffer(255)
         If Winsock.Connected Then
@@ -195,7 +193,7 @@ Partial Public Class frmMain
                 ' socket is closed and a reconnect starts.
                 While Winsock.Available = 0
                     Application.DoEvents()
-                    If Timedout = Read Then
+                    If Timedout = True Then
                         ConsoleMsg("Unable to recieve data, Server closed connection")
                         Winsock.Shutdown(SocketShutdown.Both)
                         Winsock.Close()
@@ -211,7 +209,7 @@ Partial Public Class frmMain
                     Application.DoEvents()
                     ' A timeout in the middle of a reply returns Nothing and leaves the socket
                     ' open.
-                    If Timedout = Read Then
+                    If Timedout = True Then
                         ConsoleMsg("Unable to Find End of Packet")
                         Exit Function
                     End If
@@ -238,7 +236,6 @@ Partial Public Class frmMain
     End Function
 
     Private Function SendQuery()
-        Dim Read As Boolean = True
         Dim count As Short
         Dim GQ1 As Short
         Dim GQ3 As Short
@@ -278,7 +275,7 @@ Partial Public Class frmMain
         tmrTimeout.Enabled = True
         While Gamespy.Available = 0
             Application.DoEvents()
-            If Timedout = Read Then
+            If Timedout = True Then
                 Gamespy.Close()
                 Return "FAILED"
             End If
@@ -289,7 +286,7 @@ Partial Public Class frmMain
         tmrTimeout.Enabled = True
         Do
             Application.DoEvents()
-            If Timedout = Read Then
+            If Timedout = True Then
                 ConsoleMsg("Unable to Get Whole Query Packet")
                 Gamespy.Close()
                 Return "FAILED"
@@ -355,29 +352,27 @@ ErrHndlr:
     End Sub
     ''' <summary>
     ''' Lists load in this order: status (only when UseBF2CC is True), maps, players, bans, then
-    ''' setup. The refresh timer is set last. Read is always True, so each check just tests the
-    ''' flag.
+    ''' setup. The refresh timer is set last.
     ''' </summary>
     Private Sub Init()
-        Dim Read As Boolean = True
-        If UseBF2CC = Read Then
+        If UseBF2CC = True Then
             ShowStatus()
         End If
         ShowMapList()
-        If UseBF2CC = Read Then
+        If UseBF2CC = True Then
             BF2CCShowPlayerList()
         Else
             ShowPlayerList()
         End If
         ShowBanList()
         ShowSetup()
-        If AutoRefresh = Read Then
+        If AutoRefresh = True Then
             Me.tmrPlayerUpdate.Enabled = True
         Else
             Me.tmrPlayerUpdate.Enabled = False
         End If
         ' The profiles are saved before the notice is shown.
-        If BF2CCMsg = Read Then
+        If BF2CCMsg = True Then
             SaveProfiles()
             MsgBox("ModManager is not installed on this server. Query Mode has been changed to Gamespy from now on.", MsgBoxStyle.Information, "Battlefield 2 RCON")
             BF2CCMsg = False

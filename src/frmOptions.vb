@@ -28,12 +28,11 @@ Public Class frmOptions
     End Property
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Dim mode As Boolean = True
         frmMain.GlobalForm.banPerm = radbanPerm.Checked
         frmMain.GlobalForm.BanRound = radBanRound.Checked
         frmMain.GlobalForm.BanTime = radTimeBan.Checked
         frmMain.GlobalForm.BanTimeVal = txtBanTime.Text
-        If radBF2CC.Checked = mode Then
+        If radBF2CC.Checked = True Then
             frmMain.GlobalForm.UseBF2CC = True
         Else
             frmMain.GlobalForm.UseBF2CC = False
@@ -138,8 +137,7 @@ LoadError:
     ''' from AutoRefresh.
     ''' </summary>
     Private Sub chkAutoRefresh_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAutoRefresh.CheckedChanged
-        Dim mode As Boolean = True
-        If chkAutoRefresh.Checked = mode Then
+        If chkAutoRefresh.Checked = True Then
             chkAutoRefresh.BackColor = Color.DarkRed
             chkAutoRefresh.Text = "Refresh Players"
             frmMain.GlobalForm.AutoRefresh = False
@@ -151,7 +149,6 @@ LoadError:
     End Sub
 
     Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim mode As Boolean = True
         If System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory & "\settings\settings.con") Then
             FileOpen(8, System.IO.Directory.GetCurrentDirectory & "\settings\settings.con", OpenMode.Input)
             If System.IO.File.Exists(System.IO.Directory.GetCurrentDirectory & "\settings\" & frmMain.GlobalForm.cboServers.Text & ".con") Then
@@ -176,12 +173,12 @@ LoadError:
         radTimeBan.Checked = frmMain.GlobalForm.BanTime
         txtBanTime.Text = frmMain.GlobalForm.BanTimeVal
         ' A False UseBF2CC selects the GS query method.
-        If frmMain.GlobalForm.UseBF2CC = mode Then
+        If frmMain.GlobalForm.UseBF2CC = True Then
             radBF2CC.Checked = True
         Else
             radGS.Checked = True
         End If
-        If frmMain.GlobalForm.AutoRefresh = mode Then
+        If frmMain.GlobalForm.AutoRefresh = True Then
             chkAutoRefresh.BackColor = Color.Green
             chkAutoRefresh.Text = "Refreshing Players"
         Else
