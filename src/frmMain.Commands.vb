@@ -8,25 +8,24 @@ Partial Public Class frmMain
 
    Private Sub btnPlayerInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerInfo.Click
         Dim PlayerInfoFrm As New frmPlayer
-        Dim temp1 As Short
-        Dim temp2 As Point
+        Dim Location As Point
 
 
       Dim ID As Short
       If PlayerSelected = True Then
-         Dim temp3 As Short
+         Dim i As Short
          If AxisorAllied = True Then
-            For temp3 = 1 To NumPlayers
+            For i = 1 To NumPlayers
                ' The player is found by comparing names. If names repeat, the last match wins; if
                ' none matches, ID stays 0 and row 0 is shown.
-               If PlayerInfo(temp3, 1) = AxisGrid(AxisGrid.CurrentCell.RowNumber, 1) Then
-                  ID = temp3
+               If PlayerInfo(i, 1) = AxisGrid(AxisGrid.CurrentCell.RowNumber, 1) Then
+                  ID = i
                End If
-            Next temp3
+            Next i
          Else
-            For temp3 = 1 To NumPlayers
-               If PlayerInfo(temp3, 1) = AlliedGrid(AlliedGrid.CurrentCell.RowNumber, 1) Then
-                  ID = temp3
+            For i = 1 To NumPlayers
+               If PlayerInfo(i, 1) = AlliedGrid(AlliedGrid.CurrentCell.RowNumber, 1) Then
+                  ID = i
                End If
             Next
          End If
@@ -44,13 +43,13 @@ Partial Public Class frmMain
             PlayerInfoFrm.lblPing.Text = PlayerInfo(ID, 7)
          PlayerInfoFrm.lblHash.Text = PlayerInfo(ID, 3)
             PlayerInfoFrm.lblIP.Text = PlayerInfo(ID, 2)
-            temp2 = Me.Location
+            Location = Me.Location
             ' Centres the dialog over this form. The division gives a Double, which is rounded
             ' when stored in the integer Point. Example: 800 wide form and 300 wide dialog give an
             ' offset of 250.
-            temp2.X = temp2.X + ((Me.Width - PlayerInfoFrm.Width) / 2)
-            temp2.Y = temp2.Y + ((Me.Height - PlayerInfoFrm.Height) / 2)
-            PlayerInfoFrm.Location = temp2
+            Location.X = Location.X + ((Me.Width - PlayerInfoFrm.Width) / 2)
+            Location.Y = Location.Y + ((Me.Height - PlayerInfoFrm.Height) / 2)
+            PlayerInfoFrm.Location = Location
             PlayerInfoFrm.Show()
         Else
             MsgBox("Please Select a Player.", MsgBoxStyle.Exclamation, "Battlefield 2 RCON")
@@ -92,20 +91,19 @@ theerror:
         CommandResult = ""
         CommandResult = Send(txtSend.Text)
         txtConsole.Text = txtConsole.Text & "Sending Command: " & txtSend.Text & vbCrLf
-        Dim temp1 As Short
+        Dim i As Short
         Dim DecodeResp() As Byte
-        Dim temp2 As Short
         ' ASCII encoding turns any character above 127 into "?", so the console shows those as
         ' "?". Each LF byte becomes CR LF, while CR bytes pass through unchanged.
         DecodeResp = System.Text.ASCIIEncoding.ASCII.GetBytes(CommandResult)
         CommandResult = ""
-        For temp1 = 0 To DecodeResp.Length - 1
-            If DecodeResp(temp1) = 10 Then
+        For i = 0 To DecodeResp.Length - 1
+            If DecodeResp(i) = 10 Then
                 CommandResult = CommandResult & vbCrLf
             Else
-                CommandResult = CommandResult & Chr(DecodeResp(temp1))
+                CommandResult = CommandResult & Chr(DecodeResp(i))
             End If
-        Next temp1
+        Next i
         txtConsole.Text = txtConsole.Text & CommandResult & vbCrLf
         txtConsole.SelectionStart = txtConsole.TextLength
         txtConsole.ScrollToCaret()
@@ -234,10 +232,10 @@ theerror:
       ' File layout: the map count first, then one quoted "mapList.append" record per map.
       ' btnLoadMaplist_Click reads it back in that order, so the two must change together.
       Write(2, NumMaps)
-      Dim temp1 As Short
-      For temp1 = 1 To NumMaps
-         Write(2, "mapList.append " & MapInfo(temp1, 2) & " " & MapInfo(temp1, 3))
-        Next temp1
+      Dim i As Short
+      For i = 1 To NumMaps
+         Write(2, "mapList.append " & MapInfo(i, 2) & " " & MapInfo(i, 3))
+        Next i
         FileClose(2)
       MsgBox("Current Map List saved to maplist.con", MsgBoxStyle.Information, "Battlefield 2 RCON")
         Exit Sub
@@ -266,8 +264,8 @@ saveerror:
 
     Private Sub btnLoadMaplist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadMaplist.Click
         Dim value As String
-        Dim value1 As Short
-        Dim temp1 As Short
+        Dim MapCount As Short
+        Dim i As Short
 
         If Winsock.Connected = True Then
             If MsgBox("Are you sure you wish to Upload the saved Map List to the Server? this will replace the current Map List.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Battlefield 2 RCON") = MsgBoxResult.Yes Then
@@ -282,13 +280,13 @@ saveerror:
                     CommandResult = Send("exec maplist.clear")
                     ' The file's first record is the map count written by btnSaveMapList_Click, so
                     ' it must be read before the loop; the loop reads exactly that many records.
-                    FileSystem.Input(8, value1)
-                    For temp1 = 1 To value1
+                    FileSystem.Input(8, MapCount)
+                    For i = 1 To MapCount
                         FileSystem.Input(8, value)
                         ' Each saved record already holds a full "mapList.append ..." command, so
                         ' only "exec " is put in front.
                         CommandResult = Send("exec " & value)
-                    Next temp1
+                    Next i
                     FileClose(8)
 
                     ShowMapList()
@@ -428,33 +426,32 @@ saveerror:
     Private Sub btnMovePlayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMovePlayer.Click
       If PlayerSelected = True Then
          EnableDisable(1)
-         Dim temp1 As Short
-         Dim temp2 As Short
-         Dim temp3 As Short
-         For temp1 = 0 To (AxisDT.Rows.Count - 1)
+         Dim i As Short
+         Dim j As Short
+         For i = 0 To (AxisDT.Rows.Count - 1)
             ' Column 0 of each grid is the tick box; every ticked row on both teams is handled,
             ' not just the current cell.
-            If AxisGrid.Item(temp1, 0) = True Then
-               For temp2 = 1 To NumPlayers
+            If AxisGrid.Item(i, 0) = True Then
+               For j = 1 To NumPlayers
                   ' Players are matched by name, not by ID, so every PlayerInfo row with the
                   ' ticked row's name gets a switchplayer command.
-                  If PlayerInfo(temp2, 1) = AxisGrid(temp1, 1) Then
-                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
-                     ConsoleMsg("Switched player (ID:" & PlayerInfo(temp2, 0) & ") " & PlayerInfo(temp2, 1))
+                  If PlayerInfo(j, 1) = AxisGrid(i, 1) Then
+                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(j, 0) & " 1")
+                     ConsoleMsg("Switched player (ID:" & PlayerInfo(j, 0) & ") " & PlayerInfo(j, 1))
                   End If
-               Next temp2
+               Next j
             End If
-         Next temp1
-         For temp1 = 0 To (AlliedDT.Rows.Count - 1)
-            If AlliedGrid.Item(temp1, 0) = True Then
-               For temp2 = 1 To NumPlayers
-                  If PlayerInfo(temp2, 1) = AlliedGrid(temp1, 1) Then
-                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
-                     ConsoleMsg("Switched player (ID:" & PlayerInfo(temp2, 0) & ") " & PlayerInfo(temp2, 1))
+         Next i
+         For i = 0 To (AlliedDT.Rows.Count - 1)
+            If AlliedGrid.Item(i, 0) = True Then
+               For j = 1 To NumPlayers
+                  If PlayerInfo(j, 1) = AlliedGrid(i, 1) Then
+                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(j, 0) & " 1")
+                     ConsoleMsg("Switched player (ID:" & PlayerInfo(j, 0) & ") " & PlayerInfo(j, 1))
                   End If
-               Next temp2
+               Next j
             End If
-         Next temp1
+         Next i
 
          tmrRemovePlayer.Enabled = True
          ' Waits here, pumping Windows messages so the form and tmrRemovePlayer keep running,
@@ -483,29 +480,28 @@ saveerror:
    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
       If PlayerSelected = True Then
          EnableDisable(1)
-         Dim temp1 As Short
-         Dim temp2 As Short
-         Dim temp3 As Short
-         For temp1 = 0 To (AxisDT.Rows.Count - 1)
-            If AxisGrid.Item(temp1, 0) = True Then
-               For temp2 = 1 To NumPlayers
-                  If PlayerInfo(temp2, 1) = AxisGrid(temp1, 1) Then
-                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
-                     ConsoleMsg("Switched player (ID:" & PlayerInfo(temp2, 0) & ") " & PlayerInfo(temp2, 1))
+         Dim i As Short
+         Dim j As Short
+         For i = 0 To (AxisDT.Rows.Count - 1)
+            If AxisGrid.Item(i, 0) = True Then
+               For j = 1 To NumPlayers
+                  If PlayerInfo(j, 1) = AxisGrid(i, 1) Then
+                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(j, 0) & " 1")
+                     ConsoleMsg("Switched player (ID:" & PlayerInfo(j, 0) & ") " & PlayerInfo(j, 1))
                   End If
-               Next temp2
+               Next j
             End If
-         Next temp1
-         For temp1 = 0 To (AlliedDT.Rows.Count - 1)
-            If AlliedGrid.Item(temp1, 0) = True Then
-               For temp2 = 1 To NumPlayers
-                  If PlayerInfo(temp2, 1) = AlliedGrid(temp1, 1) Then
-                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(temp2, 0) & " 1")
-                     ConsoleMsg("Switched player (ID:" & PlayerInfo(temp2, 0) & ") " & PlayerInfo(temp2, 1))
+         Next i
+         For i = 0 To (AlliedDT.Rows.Count - 1)
+            If AlliedGrid.Item(i, 0) = True Then
+               For j = 1 To NumPlayers
+                  If PlayerInfo(j, 1) = AlliedGrid(i, 1) Then
+                     CommandResult = Send("bf2cc switchplayer " & PlayerInfo(j, 0) & " 1")
+                     ConsoleMsg("Switched player (ID:" & PlayerInfo(j, 0) & ") " & PlayerInfo(j, 1))
                   End If
-               Next temp2
+               Next j
             End If
-         Next temp1
+         Next i
 
          tmrRemovePlayer.Enabled = True
          Do While tmrRemovePlayer.Enabled = True
