@@ -22,15 +22,13 @@ Public Class frmAddBadWord
     Private Sub btnAddWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddWord.Click
         ' Nothing matches an empty string here, so a blank box is refused but spaces pass.
         If txtBadWord.Text <> Nothing Then
-            Dim sTmp As String
-
             If radKickWord.Checked = True Then
-                sTmp = frmMain.GlobalForm.Send("kicker addKickWord " & txtBadWord.Text)
+                frmMain.GlobalForm.Send("kicker addKickWord " & txtBadWord.Text)
 
                 frmMain.GlobalForm.ShowModManager()
                 Me.Close()
             Else
-                sTmp = frmMain.GlobalForm.Send("kicker addBanWord " & txtBadWord.Text)
+                frmMain.GlobalForm.Send("kicker addBanWord " & txtBadWord.Text)
 
                 frmMain.GlobalForm.ShowModManager()
                 Me.Close()

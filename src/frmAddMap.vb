@@ -32,11 +32,10 @@ Public Class frmAddMap
     End Sub
 
     Private Sub btnAddMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMap.Click
-        Dim rVal As String
         If (cboMaps.Text <> "") And (cboMode.Text <> "") And (cboPlayers.Text <> "") Then
             ' Values are joined with single spaces, so a map name, mode or count containing a
             ' space is sent as extra arguments.
-            rVal = frmMain.GlobalForm.Send("exec maplist.append " & cboMaps.Text & " " & cboMode.Text & " " & cboPlayers.Text)
+            frmMain.GlobalForm.Send("exec maplist.append " & cboMaps.Text & " " & cboMode.Text & " " & cboPlayers.Text)
             frmMain.GlobalForm.ShowMapList()
             Me.Close()
         Else

@@ -25,7 +25,7 @@ Public Class frmAddMsg
     ''' </summary>
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If txtEnterAnnouncement.Text <> Nothing Then
-            Dim sTmp As String = frmMain.GlobalForm.Send("announcer addTimed " & Me.txtStartDelay.Text & " " & txtInterval.Text & " " & txtEnterAnnouncement.Text)
+            frmMain.GlobalForm.Send("announcer addTimed " & Me.txtStartDelay.Text & " " & txtInterval.Text & " " & txtEnterAnnouncement.Text)
             frmMain.GlobalForm.ShowMsgs()
             Me.Close()
         Else

@@ -32,7 +32,6 @@ Public Class frmBanPlayer
 
     Private Sub btnConfirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfirm.Click
         Dim TimeOfBan As String = Nothing
-        Dim SendValue As String
         If radMM.Checked = True Then
             ' banby passes the admin name unquoted, so a space would split it into separate
             ' command arguments.
@@ -46,7 +45,7 @@ Public Class frmBanPlayer
             ' Only announced without ModManager; with it, BanMessage is passed to the ban command
             ' instead.
             If Not BanMessage = "" And .UseBF2CC = False Then
-                SendValue = .Send("exec game.sayall """ & "Banning player " & PlayerToBeBanned & " " & BanMessage & """")
+                .Send("exec game.sayall """ & "Banning player " & PlayerToBeBanned & " " & BanMessage & """")
 
             End If
             If .AxisorAllied = True Then
@@ -79,28 +78,28 @@ Public Class frmBanPlayer
             ' The radio buttons share one group box, so only one of these blocks runs.
             If radIP.Checked Then
                 If .UseBF2CC = True Then
-                    SendValue = .Send("exec admin.banplayer " & BannedPlayerID & " " & TimeOfBan & " " & BanMessage)
+                    .Send("exec admin.banplayer " & BannedPlayerID & " " & TimeOfBan & " " & BanMessage)
                 Else
-                    SendValue = .Send("exec admin.banplayer " & BannedPlayerID & " " & TimeOfBan)
+                    .Send("exec admin.banplayer " & BannedPlayerID & " " & TimeOfBan)
                 End If
                 .ConsoleMsg("Banned I.P of player (ID:" & BannedPlayerID & ") " & PlayerToBeBanned, 0)
             End If
             If radCD.Checked = True Then
                 If .UseBF2CC = True Then
-                    SendValue = .Send("exec admin.banplayerkey " & BannedPlayerID & " " & TimeOfBan & " " & BanMessage)
+                    .Send("exec admin.banplayerkey " & BannedPlayerID & " " & TimeOfBan & " " & BanMessage)
                 Else
-                    SendValue = .Send("exec admin.banplayerkey " & BannedPlayerID & " " & TimeOfBan)
+                    .Send("exec admin.banplayerkey " & BannedPlayerID & " " & TimeOfBan)
                 End If
 
                 .ConsoleMsg("Banned CD Key of player (ID:" & BannedPlayerID & ") " & PlayerToBeBanned, 0)
             End If
             If radPB.Checked = True Then
-                SendValue = .Send("exec PB_SV_Ban " & PlayerToBeBanned & " " & BanMessage)
+                .Send("exec PB_SV_Ban " & PlayerToBeBanned & " " & BanMessage)
                 .ConsoleMsg("PunkBuster Banned player (ID:" & BannedPlayerID & ") " & PlayerToBeBanned, 0)
 
             End If
             If radMM.Checked = True Then
-                SendValue = .Send("banby " & BannedPlayerID & " " & txtBannedBy.Text & " " & TimeOfBan & " " & """" & BanMessage & """")
+                .Send("banby " & BannedPlayerID & " " & txtBannedBy.Text & " " & TimeOfBan & " " & """" & BanMessage & """")
                 .ConsoleMsg("Added Detailed ban to ModManager Banlist for player (ID:" & BannedPlayerID & ") " & PlayerToBeBanned, 0)
 
             End If

@@ -1,7 +1,6 @@
 Partial Public Class frmChat
 
     Dim Result As String
-    Dim tmp As String
     ''' <summary>
     ''' Only rows 0-49 are ever filled.
     ''' </summary>
@@ -29,19 +28,13 @@ Partial Public Class frmChat
         Next
 
         Result = System.Text.Encoding.ASCII.GetChars(ChatBuffer)
-        tmp = Result.Replace("HUD_TEXT_CHAT_TEAM", "")
-        Result = tmp
-        tmp = Result.Replace("HUD_CHAT_DEADPREFIX", "")
-        Result = tmp
-        tmp = Result.Replace("*'1DEAD'0*", "")
-        Result = tmp
-        tmp = Result.Replace("*'1MORT'0*", "")
-        Result = tmp
-        tmp = Result.Replace("HUD_TEXT_CHAT_COMMANDER", " (Commander)  ")
-        Result = tmp
-        tmp = Result.Replace("HUD_TEXT_CHAT_SQUAD", "")
-        Result = tmp
-        tmp = Result.Replace("HUD_TEXT_CHAT_TEAMHUD_CHAT_DEADPREFIX", "")
+        Result = Result.Replace("HUD_TEXT_CHAT_TEAM", "")
+        Result = Result.Replace("HUD_CHAT_DEADPREFIX", "")
+        Result = Result.Replace("*'1DEAD'0*", "")
+        Result = Result.Replace("*'1MORT'0*", "")
+        Result = Result.Replace("HUD_TEXT_CHAT_COMMANDER", " (Commander)  ")
+        Result = Result.Replace("HUD_TEXT_CHAT_SQUAD", "")
+        Result = Result.Replace("HUD_TEXT_CHAT_TEAMHUD_CHAT_DEADPREFIX", "")
 
         ' Each message takes seven fields. Fields 0-5 are kept and the seventh is skipped, so the
         ' second message starts at index 7.

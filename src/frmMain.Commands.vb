@@ -65,12 +65,8 @@ Partial Public Class frmMain
             CommandResult = ""
             CommandResult = Send(txtSend.Text)
             txtConsole.Text = txtConsole.Text & "Sending Command: " & txtSend.Text & vbCrLf
-            Dim tmpstr As String
-
-            tmpstr = CommandResult.Replace(vbLf, vbCr)
-            CommandResult = tmpstr
-            tmpstr = CommandResult.Replace(vbCr, vbCrLf)
-            CommandResult = tmpstr
+            CommandResult = CommandResult.Replace(vbLf, vbCr)
+            CommandResult = CommandResult.Replace(vbCr, vbCrLf)
             txtConsole.Text = txtConsole.Text & CommandResult & vbCrLf
             txtConsole.SelectionStart = txtConsole.TextLength
             txtConsole.ScrollToCaret()

@@ -319,7 +319,6 @@ Partial Public Class frmMain
     End Sub
 
     Public Sub ShowSetup()
-        Dim strAutoTrim As String
         ' Any failed send or CBool conversion jumps to the handler. Fields read before the failure
         ' keep their new values and later ones keep their old values. The controls are re-enabled
         ' either way.
@@ -332,114 +331,93 @@ Partial Public Class frmMain
         ' server name
         CommandResult = Send("exec sv.welcomeMessage")
         ' Replies end in line feeds, which would break CBool and clutter the text boxes.
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtWelcomeMessage.Text = CommandResult
 
         ' set server options
         CommandResult = Send("exec sv.autoRecord")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         ' CBool accepts numeric text such as "1" or "0". Any other reply raises an error, which
         ' goes to errorhandler.
         chkBattleRecorder.Checked = CBool(CommandResult)
 
         CommandResult = Send("exec sv.allowNoseCam")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         chkNoseCam.Checked = CBool(CommandResult)
 
         CommandResult = Send("exec sv.allowFreecam")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         chkFreeView.Checked = CBool(CommandResult)
 
         CommandResult = Send("exec sv.allowExternalviews")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         chkExternalViews.Checked = CBool(CommandResult)
 
         CommandResult = Send("exec sv.hitIndicator")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         chkHitIndicator.Checked = CBool(CommandResult)
 
         ' timers
         CommandResult = Send("exec sv.startDelay")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtStartDelay.Text = CommandResult
 
         CommandResult = Send("exec sv.endDelay")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtEndDelay.Text = CommandResult
 
         CommandResult = Send("exec sv.spawnTime")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtSpawnTime.Text = CommandResult
 
         CommandResult = Send("exec sv.manDownTime")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtManDownTime.Text = CommandResult
 
         ' scores
         CommandResult = Send("exec sv.ticketRatio")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtTicketRatio.Text = CommandResult
 
         CommandResult = Send("exec sv.roundsPerMap")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtNumRounds.Text = CommandResult
 
         CommandResult = Send("exec sv.timeLimit")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtTimeLimit.Text = CommandResult
 
         CommandResult = Send("exec sv.scoreLimit")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtScoreLimit.Text = CommandResult
 
         ' teamkill punishment
         CommandResult = Send("exec sv.tkPunishEnabled")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         chkEnableTKPunish.Checked = CBool(CommandResult)
 
         CommandResult = Send("exec sv.tkPunishByDefault")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         chkDefaultPunish.Checked = CBool(CommandResult)
 
         CommandResult = Send("exec sv.tkNumPunishToKick")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtNumTKtoKick.Text = CommandResult
 
         CommandResult = Send("exec sv.soldierFriendlyFire")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtSoldierFF.Text = CommandResult
 
         CommandResult = Send("exec sv.vehicleFriendlyFire")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtVehicleFF.Text = CommandResult
 
         CommandResult = Send("exec sv.soldierSplashFriendlyFire")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtSoldierSFF.Text = CommandResult
 
         CommandResult = Send("exec sv.vehicleSplashFriendlyFire")
-        strAutoTrim = CommandResult.Replace(vbLf, "")
-        CommandResult = strAutoTrim
+        CommandResult = CommandResult.Replace(vbLf, "")
         txtVehicleSFF.Text = CommandResult
 
         EnableDisable(2)

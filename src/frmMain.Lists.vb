@@ -444,8 +444,7 @@ errcatch:
         lblConnState.Text = "Getting Player List"
         EnableDisable(1)
         CommandResult = Send("bf2cc pl") 'Queries BF2CC for player list
-        Dim newcommand As String = CommandResult.Replace(Chr(13), Chr(9))
-        CommandResult = newcommand
+        CommandResult = CommandResult.Replace(Chr(13), Chr(9))
         ' Carriage returns became tabs above, so records and fields split into one flat list of 42
         ' fields per player. Player 2, for example, starts at index 42, with the name at 43 and
         ' the team at 44.
@@ -650,14 +649,12 @@ errcatch:
             UseBF2CC = False
             BF2CCMsg = True
         Else
-            Dim newcommand As String = CommandResult.Replace(Chr(9), "/"c)
-            CommandResult = newcommand
+            CommandResult = CommandResult.Replace(Chr(9), "/"c)
 
             ' Tabs become "/" and newlines become spaces, so the whole reply splits into one list.
             ' Field 3 is the player count, 7 the server name, 8 and 13 the team codes, and 11 and
             ' 16 the ticket counts.
-            newcommand = CommandResult.Replace(Chr(10), " "c)
-            CommandResult = newcommand
+            CommandResult = CommandResult.Replace(Chr(10), " "c)
             ParsedList = (CommandResult.Split("/"c))
 
             ' A non-numeric field here raises a conversion error that jumps to errcatch.

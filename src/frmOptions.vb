@@ -66,10 +66,9 @@ Public Class frmOptions
     End Sub
 
     Private Sub btnLogFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogFile.Click
-        Dim TimeVar As Integer
         ' Paths are built from the current working directory, which need not be the program's
         ' folder.
-        TimeVar = Shell("C:\windows\notepad.exe " & System.IO.Directory.GetCurrentDirectory & "\settings\rcon.log", AppWinStyle.NormalFocus)
+        Shell("C:\windows\notepad.exe " & System.IO.Directory.GetCurrentDirectory & "\settings\rcon.log", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub btnSaveBans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveBans.Click
@@ -107,20 +106,20 @@ SaveError:
         ' server.
         If MsgBox("Are you sure you wish to load the saved Ban List?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Battlefield 2 RCON") = MsgBoxResult.Yes Then
             Dim I As Int16, IPBanIP As String, IPBanReason As String, KeyBanKey As String, KeyBanReason As String
-            Dim NumBans As Int16, TimeVar As String
+            Dim NumBans As Int16
             FileOpen(1, System.IO.Directory.GetCurrentDirectory & "\settings\banlist.con", OpenMode.Input)
             Input(1, NumBans)
             For I = 1 To NumBans
                 Input(1, IPBanIP)
                 Input(1, IPBanReason)
                 ' Only the address is trimmed; the reason is sent as stored.
-                TimeVar = frmMain.GlobalForm.Send("exec admin.addAddressToBanList " & Trim(IPBanIP) & " " & IPBanReason)
+                frmMain.GlobalForm.Send("exec admin.addAddressToBanList " & Trim(IPBanIP) & " " & IPBanReason)
             Next I
             Input(1, NumBans)
             For I = 1 To NumBans
                 Input(1, KeyBanKey)
                 Input(1, KeyBanReason)
-                TimeVar = frmMain.GlobalForm.Send("exec admin.addKeyToBanList " & Trim(KeyBanKey) & " " & KeyBanReason)
+                frmMain.GlobalForm.Send("exec admin.addKeyToBanList " & Trim(KeyBanKey) & " " & KeyBanReason)
             Next I
             FileClose(1)
             frmMain.GlobalForm.ShowBanList()
