@@ -3,7 +3,7 @@ Partial Public Class frmChat
 
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents txtChat As System.Windows.Forms.TextBox
-    Friend WithEvents btnWarnPlayer As System.Windows.Forms.Button
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents txtChatSend As System.Windows.Forms.TextBox
     Friend WithEvents tmrChatUpdate As System.Windows.Forms.Timer
     Friend WithEvents Button1 As System.Windows.Forms.Button
@@ -28,7 +28,7 @@ Partial Public Class frmChat
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmChat))
-        Me.btnWarnPlayer = New System.Windows.Forms.Button()
+        Me.btnRefresh = New System.Windows.Forms.Button()
         Me.txtChatSend = New System.Windows.Forms.TextBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.btnChatSend = New System.Windows.Forms.Button()
@@ -37,14 +37,14 @@ Partial Public Class frmChat
         Me.txtChat = New System.Windows.Forms.TextBox()
         Me.SuspendLayout()
         '
-        'btnWarnPlayer
+        'btnRefresh
         '
-        Me.btnWarnPlayer.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.btnWarnPlayer.Location = New System.Drawing.Point(8, 8)
-        Me.btnWarnPlayer.Name = "btnWarnPlayer"
-        Me.btnWarnPlayer.Size = New System.Drawing.Size(88, 24)
-        Me.btnWarnPlayer.TabIndex = 3
-        Me.btnWarnPlayer.Text = "Refresh"
+        Me.btnRefresh.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnRefresh.Location = New System.Drawing.Point(8, 8)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(88, 24)
+        Me.btnRefresh.TabIndex = 3
+        Me.btnRefresh.Text = "Refresh"
         '
         'txtChatSend
         '
@@ -106,7 +106,7 @@ Partial Public Class frmChat
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.ClientSize = New System.Drawing.Size(568, 437)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtChat, Me.txtChatSend, Me.btnWarnPlayer, Me.Button1, Me.btnChatSend, Me.btnClose})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtChat, Me.txtChatSend, Me.btnRefresh, Me.Button1, Me.btnChatSend, Me.btnClose})
         Me.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmChat"

@@ -138,10 +138,7 @@ Partial Public Class frmChat
 
     End Sub
 
-    ''' <summary>
-    ''' This button's text is "Refresh".
-    ''' </summary>
-    Private Sub btnWarnPlayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWarnPlayer.Click
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         If frmMain.GlobalForm.UseBF2CC = True Then
             UpdateChat()
         End If

@@ -107,14 +107,14 @@ theerror:
    End Sub
 
    Private Sub btnSayAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSayAll.Click
-        Dim ChatGiveFrm As New frmChat
+        Dim ChatFrm As New frmChat
         Dim Location As Point
 
         Location = Me.Location
-        Location.X = Location.X + ((Me.Width - ChatGiveFrm.Width) / 2)
-        Location.Y = Location.Y + ((Me.Height - ChatGiveFrm.Height) / 2)
-        ChatGiveFrm.Location = Location
-            ChatGiveFrm.Show()
+        Location.X = Location.X + ((Me.Width - ChatFrm.Width) / 2)
+        Location.Y = Location.Y + ((Me.Height - ChatFrm.Height) / 2)
+        ChatFrm.Location = Location
+            ChatFrm.Show()
 
 
     End Sub

@@ -171,7 +171,7 @@ Partial Public Class frmMain
         Me.MenuItem21 = New System.Windows.Forms.MenuItem
         Me.MenuItem22 = New System.Windows.Forms.MenuItem
         Me.tmrTimeout = New System.Windows.Forms.Timer(Me.components)
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.tmrReconnect = New System.Windows.Forms.Timer(Me.components)
         Me.tmrPlayerUpdate = New System.Windows.Forms.Timer(Me.components)
         Me.tmrRemovePlayer = New System.Windows.Forms.Timer(Me.components)
         Me.tmrMapChange = New System.Windows.Forms.Timer(Me.components)
@@ -1444,9 +1444,9 @@ Partial Public Class frmMain
         '
         Me.tmrTimeout.Interval = 5000
         '
-        'Timer1
+        'tmrReconnect
         '
-        Me.Timer1.Interval = 5000
+        Me.tmrReconnect.Interval = 5000
         '
         'tmrPlayerUpdate
         '

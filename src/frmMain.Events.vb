@@ -473,8 +473,8 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Timer1.Enabled = False
+    Private Sub tmrReconnect_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrReconnect.Tick
+        tmrReconnect.Enabled = False
     End Sub
 
 End Class

@@ -206,7 +206,7 @@ errcatch:
         Dim dAxisView As DataView
         Dim dAlliedView As DataView
         Dim countr As Short
-        Dim Filter_Player As String
+        Dim QueryReply As String
         Dim AxisTeam As String
         Dim AlliedTeam As String
         countr = 1
@@ -274,11 +274,11 @@ errcatch:
             Loop
 
             'Gets playerinfo from gamespy query
-            Filter_Player = SendQuery()
-            If Filter_Player.StartsWith("FAILED") Then
+            QueryReply = SendQuery()
+            If QueryReply.StartsWith("FAILED") Then
                 ConsoleMsg("Could not get Gamespy Query")
             Else
-                QueryResult = Split(Filter_Player, "/")
+                QueryResult = Split(QueryReply, "/")
                 i = Array.IndexOf(QueryResult, "hostname")
                 Me.Text = "Battlefield 2 Remote Server Manager - " & QueryResult(i + 1)
                 ' Array.IndexOf matches whole elements, so the leading space in " team_t" is part
@@ -436,10 +436,10 @@ errcatch:
     End Sub
     Public Sub BF2CCShowPlayerList()
         On Error GoTo errcatch
-        Dim playeroraxisRow As DataRow
+        Dim alliedRow As DataRow
         Dim axisRow As DataRow
         Dim dAxisView As DataView
-        Dim dPOAView As DataView
+        Dim dAlliedView As DataView
 
         lblConnState.Text = "Getting Player List"
         EnableDisable(1)
@@ -467,7 +467,7 @@ errcatch:
 
 
         dAxisView = New DataView(AxisDT)
-        dPOAView = New DataView(AlliedDT)
+        dAlliedView = New DataView(AlliedDT)
         AxisDT.Clear()
         AlliedDT.Clear()
         Dim j As Short = 0
@@ -483,11 +483,11 @@ errcatch:
                 AxisDT.Rows.Add(axisRow)
             ElseIf PlayerInfo(i, 8) = 2 Then 'Allied
                 k += 1
-                playeroraxisRow = AlliedDT.NewRow
-                playeroraxisRow(0) = PlayerInfo(i, 1)
-                playeroraxisRow(1) = PlayerInfo(i, 4)
-                playeroraxisRow(2) = PlayerInfo(i, 7)
-                AlliedDT.Rows.Add(playeroraxisRow)
+                alliedRow = AlliedDT.NewRow
+                alliedRow(0) = PlayerInfo(i, 1)
+                alliedRow(1) = PlayerInfo(i, 4)
+                alliedRow(2) = PlayerInfo(i, 7)
+                AlliedDT.Rows.Add(alliedRow)
             End If
         Next
         ' Counts are appended to the current label text, which ShowStatus sets to a prefix ending
@@ -496,9 +496,9 @@ errcatch:
         lblAxisPlayers.Text = lblAxisPlayers.Text & j
 
         dAxisView.Sort = "AxisScore DESC"
-        dPOAView.Sort = "AlliedScore DESC"
+        dAlliedView.Sort = "AlliedScore DESC"
         AxisGrid.DataSource = dAxisView
-        AlliedGrid.DataSource = dPOAView
+        AlliedGrid.DataSource = dAlliedView
         lblConnState.Text = "Connected"
         EnableDisable(2)
         Exit Sub
@@ -516,14 +516,14 @@ errcatch:
         Dim CountPosIPOver As Short
         Dim CountPosKey As Short
         Dim i As Short
-        Dim IPBankCtr As Short
+        Dim IPBanCtr As Short
         Dim IPBanRow As DataRow
         Dim dIPBanView As DataView
-        Dim KeyBankCtr As Short
+        Dim KeyBanCtr As Short
         Dim KeyBanRow As DataRow
         Dim dKeyBanView As DataView
-        IPBankCtr = 1
-        KeyBankCtr = 1
+        IPBanCtr = 1
+        KeyBanCtr = 1
         On Error GoTo errcatch
 
         Array.Clear(IPBanInfo, 0, IPBanInfo.Length)
@@ -560,21 +560,21 @@ errcatch:
             End If
 
             If (CountPosIP <> -1 And CountPosIPOver <> -1) Then
-                NumIPBans = IPBankCtr
+                NumIPBans = IPBanCtr
                 CountPosIP = CountPosIP + 4
-                IPBanInfo(IPBankCtr, 0) = Trim(CommandResult.Substring(CountPosIP, (CountPosIPOver - CountPosIP)))
+                IPBanInfo(IPBanCtr, 0) = Trim(CommandResult.Substring(CountPosIP, (CountPosIPOver - CountPosIP)))
                 ' The next search starts after this "IP:", so each entry is read once.
                 StartPos = CountPosIP
                 EndPos = CommandResult.IndexOf(Chr(10), CountPosIPOver)
                 'Get Time left on ban.
                 If EndPos > CountPosIPOver Then
-                    IPBanInfo(IPBankCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, (EndPos - CountPosIPOver)))
+                    IPBanInfo(IPBanCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, (EndPos - CountPosIPOver)))
                 Else
                     ' The last entry may have no trailing newline. Its time then runs to the end
                     ' of the reply.
-                    IPBanInfo(IPBankCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, Len(CommandResult) - CountPosIPOver))
+                    IPBanInfo(IPBanCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, Len(CommandResult) - CountPosIPOver))
                 End If
-                IPBankCtr = IPBankCtr + 1
+                IPBanCtr = IPBanCtr + 1
             End If
         Loop
 
@@ -592,27 +592,27 @@ errcatch:
                 CountPosIPOver = CommandResult.IndexOf(Chr(32), (CountPosKey + 6))
             End If
             If (CountPosKey <> -1 And CountPosIPOver <> -1) Then
-                NumKeyBans = KeyBankCtr
+                NumKeyBans = KeyBanCtr
                 ' Skips "Key: ". Keys are read as a fixed 32 characters, the same length as the
                 ' player hash.
                 CountPosKey = CountPosKey + 5
-                KeyBanInfo(KeyBankCtr, 0) = Trim(CommandResult.Substring(CountPosKey, 32))
+                KeyBanInfo(KeyBanCtr, 0) = Trim(CommandResult.Substring(CountPosKey, 32))
                 StartPos = CountPosKey
                 EndPos = CommandResult.IndexOf(Chr(10), CountPosIPOver)
                 'Get time left on ban
                 If EndPos > CountPosIPOver Then
-                    KeyBanInfo(KeyBankCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, (EndPos - CountPosIPOver)))
+                    KeyBanInfo(KeyBanCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, (EndPos - CountPosIPOver)))
                 Else
-                    KeyBanInfo(KeyBankCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, Len(CommandResult) - CountPosIPOver))
+                    KeyBanInfo(KeyBanCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, Len(CommandResult) - CountPosIPOver))
                 End If
-                KeyBankCtr = KeyBankCtr + 1
+                KeyBanCtr = KeyBanCtr + 1
             End If
         Loop
 
         'Populates IP Bans
         dIPBanView = New DataView(IPBanDT)
-        ' IPBankCtr is one past the last ban found. An empty list leaves it at 1 and adds no rows.
-        For i = 1 To IPBankCtr - 1
+        ' IPBanCtr is one past the last ban found. An empty list leaves it at 1 and adds no rows.
+        For i = 1 To IPBanCtr - 1
             IPBanRow = IPBanDT.NewRow
             IPBanRow(0) = IPBanInfo(i, 0)
             IPBanRow(1) = IPBanInfo(i, 1)
@@ -622,7 +622,7 @@ errcatch:
 
         'Populates Key Bans
         dKeyBanView = New DataView(KeyBanDT)
-        For i = 1 To KeyBankCtr - 1
+        For i = 1 To KeyBanCtr - 1
             KeyBanRow = KeyBanDT.NewRow
             KeyBanRow(0) = KeyBanInfo(i, 0)
             KeyBanRow(1) = KeyBanInfo(i, 1)

@@ -32,16 +32,16 @@ Partial Public Class frmMain
         Return digestHex
     End Function
     ''' <summary>
-    ''' The loop ends only when something clears Timer1.Enabled. Until then, DoEvents keeps the form
-    ''' responsive while the map changes.
+    ''' The loop ends only when something clears tmrReconnect.Enabled. Until then, DoEvents keeps
+    ''' the form responsive while the map changes.
     ''' </summary>
     Private Sub Reconnect()
         ConsoleMsg("Disconnected, Retrying Connection...")
         Me.lblConnState.Text = "Map Changing, Reconnecting"
         Me.btnConnect.Text = "Connect"
         EnableDisable(1)
-        Timer1.Enabled = True
-        Do While Timer1.Enabled = True
+        tmrReconnect.Enabled = True
+        Do While tmrReconnect.Enabled = True
             Application.DoEvents()
         Loop
         ConnectionDisabled = False
@@ -52,7 +52,7 @@ Partial Public Class frmMain
         ' IPAddress.Parse and CInt throw on malformed text before any socket is opened.
         Dim RemoteHost As New IPEndPoint(IPAddress.Parse(Trim(txtIPAddress.Text)), CInt(Trim(txtPort.Text)))
         Dim password As String
-        Dim CtrlSeq As Short
+        Dim SeedStart As Short
         Dim DigestSeed As String
         Dim iRet As Integer
         ' A new socket is made for every login, because a closed Socket cannot connect again.
@@ -127,22 +127,21 @@ Partial Public Class frmMain
         reply = reply & "\n\n"
         ' Here we get the client or server digest seed used to create the digest
         ' And send the login command to the server or client
-        Dim tmpstr As String = "### Digest seed: "
-        ' InStr positions start at 1, so adding the 17-character marker moves CtrlSeq onto the
+        Dim SeedMarker As String = "### Digest seed: "
+        ' InStr positions start at 1, so adding the 17-character marker moves SeedStart onto the
         ' first seed character. A marker at 1 puts the seed at 18; a missing marker gives 0.
-        CtrlSeq = InStr(reply, tmpstr)
-        If CtrlSeq <> 0 Then
-            CtrlSeq = CtrlSeq + Len(tmpstr)
-            Dim Templong As Short = InStr(CtrlSeq, reply, "\n\n")
-            DigestSeed = Mid(reply, CtrlSeq, Templong - CtrlSeq)
+        SeedStart = InStr(reply, SeedMarker)
+        If SeedStart <> 0 Then
+            SeedStart = SeedStart + Len(SeedMarker)
+            Dim SeedEnd As Short = InStr(SeedStart, reply, "\n\n")
+            DigestSeed = Mid(reply, SeedStart, SeedEnd - SeedStart)
         End If
         password = Digest(DigestSeed, Trim(txtPassword.Text))
-        tmpstr = "login " + password
         CommandResult = "" 'clear commandresult first
         ' Only a reply starting with "Authentication success" counts as logged in, and only then
         ' are the lists loaded.
-        CommandResult = Send(tmpstr)
-        ' No reply: Send or Recieve has already dealt with that (a silent server is reconnected).
+        CommandResult = Send("login " + password)
+        ' No reply: Send or Receive has already dealt with that (a silent server is reconnected).
         If CommandResult Is Nothing Then Exit Sub
         If CommandResult.StartsWith("Authentication success") Then
             ConsoleMsg(CommandResult)
@@ -172,7 +171,7 @@ Partial Public Class frmMain
             Me.lblConnState.Text = "Disconnected"
             Exit Function
         End Try
-        message = Recieve()
+        message = Receive()
         Return message
     End Function
 
@@ -180,7 +179,7 @@ Partial Public Class frmMain
     ''' This reads until a 0x04 byte and returns the text before it. Bytes after it in the same
     ''' chunk are lost. The outer Do runs only once, because Return is inside it.
     ''' </summary>
-    Private Function Recieve()
+    Private Function Receive()
         Dim message As String = Nothing
         ReDim Buffer(255)
         If Winsock.Connected Then
@@ -237,8 +236,8 @@ Partial Public Class frmMain
 
     Private Function SendQuery()
         Dim count As Short
-        Dim GQ1 As Short
-        Dim GQ3 As Short
+        Dim i As Short
+        Dim ScorePos As Short
         Dim RemoteHost As New IPEndPoint(IPAddress.Parse(Trim(txtIPAddress.Text)), CInt(Trim(txtGSQuery.Text)))
         Gamespy = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
         Dim ToSplit As String = Nothing
@@ -310,21 +309,21 @@ Partial Public Class frmMain
             Next
             ' Reading stops once "score_t" appears in the gathered text. Otherwise another
             ' datagram is read and appended.
-            GQ3 = ToSplit.IndexOf("score_t")
-            If GQ3 <> -1 Then
+            ScorePos = ToSplit.IndexOf("score_t")
+            If ScorePos <> -1 Then
                 GoTo Endcap
             End If
             ' The last three slash pieces are dropped before the next datagram is added. For
             ' example, 10 pieces keep 7.
             Splitted = Split(ToSplit, "/", , CompareMethod.Binary)
             ToSplit = ""
-            For GQ1 = 0 To Splitted.Length - 4
-                ToSplit = ToSplit + Splitted(GQ1) + "/"
+            For i = 0 To Splitted.Length - 4
+                ToSplit = ToSplit + Splitted(i) + "/"
             Next
         Loop
 Endcap:
-        GQ3 = GQ3 + 14 ' Get the length of the string containing \score_t\
-        ToSplit = ToSplit.Substring(0, GQ3)
+        ScorePos = ScorePos + 14 ' Get the length of the string containing \score_t\
+        ToSplit = ToSplit.Substring(0, ScorePos)
         Gamespy.Shutdown(SocketShutdown.Both)
         Gamespy.Close()
         Return ToSplit

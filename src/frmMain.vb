@@ -158,7 +158,7 @@ Partial Public Class frmMain
     ''' All of these timers share the UI thread, so their Tick handlers never run at the same time
     ''' as each other or as any button or menu handler.
     ''' </summary>
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents tmrReconnect As System.Windows.Forms.Timer
     Friend WithEvents tmrPlayerUpdate As System.Windows.Forms.Timer
     Friend WithEvents AxisName As System.Windows.Forms.DataGridTextBoxColumn
     Friend WithEvents tmrRemovePlayer As System.Windows.Forms.Timer

@@ -202,7 +202,7 @@ Public Module Ui
     Public Sub ShortWaits(ByVal cut As Boolean)
         Run(Sub()
                 Main().tmrTimeout.Interval = If(cut, 1000, 5000)
-                Main().Timer1.Interval = If(cut, 300, 5000)
+                Main().tmrReconnect.Interval = If(cut, 300, 5000)
             End Sub)
     End Sub
 
