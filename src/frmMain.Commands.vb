@@ -76,9 +76,9 @@ theerror:
    Private Sub txtSend_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSend.KeyPress
       Dim key As Char = e.KeyChar
 
-      ' Only the Enter key (13) sends the command; all other keys return here and are typed into
+      ' Only the Enter key sends the command; all other keys return here and are typed into
       ' the box as normal.
-      If Asc(key) <> 13 Then
+      If key <> ControlChars.Cr Then
          Exit Sub
       End If
       ' Any runtime error from here on jumps to theerror and ends the handler without a message.

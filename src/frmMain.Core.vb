@@ -448,8 +448,8 @@ errorhandler:
                             ' The reason is appended straight after the player name, so the caller
                             ' has to supply any leading space or separator.
                             If Not Message = "" Then
-                                CommandResult = Send("exec game.sayall " + Chr(34) + _
-                                     "ADMIN: Kicked player " + PlayerInfo(l, 1) + Message + Chr(34))
+                                CommandResult = Send("exec game.sayall " + ControlChars.Quote + _
+                                     "ADMIN: Kicked player " + PlayerInfo(l, 1) + Message + ControlChars.Quote)
 
                             End If
                             CommandResult = Send("exec admin.kickplayer " + PlayerInfo(l, 0))
@@ -464,8 +464,8 @@ errorhandler:
                     For l = 1 To NumPlayers
                         If PlayerInfo(l, 1) = AlliedGrid(i, 1) Then
                             If Not Message = "" Then
-                                CommandResult = Send("exec game.sayall " + Chr(34) + _
-                                    " Kicked player " + PlayerInfo(l, 1) + Message + Chr(34))
+                                CommandResult = Send("exec game.sayall " + ControlChars.Quote + _
+                                    " Kicked player " + PlayerInfo(l, 1) + Message + ControlChars.Quote)
 
                             End If
                             CommandResult = Send("exec admin.kickplayer " + PlayerInfo(l, 0))
@@ -531,7 +531,7 @@ errorhandler:
                 EnableDisable(1)
 
                 If Not Message = "" Then ' if theres a reason then send it out before banning IP
-                    CommandResult = Send("exec game.sayall " + Chr(34) + "Banned player " + PlayerInfo(n, 1) + "'s I.P Address" + Message + Chr(34))
+                    CommandResult = Send("exec game.sayall " + ControlChars.Quote + "Banned player " + PlayerInfo(n, 1) + "'s I.P Address" + Message + ControlChars.Quote)
 
                 End If
 
@@ -590,7 +590,7 @@ errorhandler:
                 EnableDisable(1)
 
                 If Not Message = "" Then ' if theres a reason then send it out before banning the key
-                    CommandResult = Send("exec game.sayall " + Chr(34) + "Banned player " + PlayerInfo(n, 1) + "'s CD Key" + Message + Chr(34))
+                    CommandResult = Send("exec game.sayall " + ControlChars.Quote + "Banned player " + PlayerInfo(n, 1) + "'s CD Key" + Message + ControlChars.Quote)
 
                 End If
 

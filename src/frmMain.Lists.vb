@@ -106,7 +106,7 @@ Partial Public Class frmMain
                 EnableDisable(2)
                 Exit Sub
             End If
-            QuotePos = CommandResult.IndexOf(Chr(34), StartPos)
+            QuotePos = CommandResult.IndexOf(ControlChars.Quote, StartPos)
             GPMPos = CommandResult.IndexOf("gpm", StartPosGPM)
             If (QuotePos <> -1 And GPMPos <> -1) Then
                 NumMaps = ctr
@@ -116,14 +116,14 @@ Partial Public Class frmMain
                 MapInfo(ctr, 1) = ctr - 1
                 '--Get Map Name--
                 QuotePos = QuotePos + 1
-                EndPos = CommandResult.IndexOf(Chr(34), QuotePos)
+                EndPos = CommandResult.IndexOf(ControlChars.Quote, QuotePos)
                 If EndPos > QuotePos Then
                     MapInfo(ctr, 2) = CommandResult.Substring(QuotePos, EndPos - QuotePos)
                     StartPos = EndPos + 1
                 End If
 
                 '--Get Game Mode--
-                EndPos = CommandResult.IndexOf(Chr(10), GPMPos)
+                EndPos = CommandResult.IndexOf(ControlChars.Lf, GPMPos)
                 If EndPos > GPMPos Then
                     ' The mode text starts at "gpm" itself and runs up to the newline.
                     MapInfo(ctr, 3) = CommandResult.Substring(GPMPos, (EndPos - GPMPos))
@@ -138,7 +138,7 @@ Partial Public Class frmMain
         ' InStr is 1-based, so CountPos - 1 is the length of the first line. A reply of "2" &
         ' Chr(10) gives CountPos = 2 and Substring(0, 1) = "2". With no newline, Substring(0, -1)
         ' raises an error that jumps to errcatch.
-        CountPos = InStr(CommandResult, Chr(10))
+        CountPos = InStr(CommandResult, ControlChars.Lf)
         CurrMapName = CommandResult.Substring(0, CountPos - 1)
         'Marks the current map on the datagrid.
         For i = 1 To ctr
@@ -150,7 +150,7 @@ Partial Public Class frmMain
         CommandResult = Send("exec admin.nextlevel")
         'Marks the next map on the datagrid.
         If CommandResult <> "" Then
-            CountPos = InStr(CommandResult, Chr(10))
+            CountPos = InStr(CommandResult, ControlChars.Lf)
             NextMapName = CommandResult.Substring(0, CountPos - 1)
             For i = 1 To ctr
                 If MapInfo(i, 1) = NextMapName Then
@@ -444,11 +444,11 @@ errcatch:
         lblConnState.Text = "Getting Player List"
         EnableDisable(1)
         CommandResult = Send("bf2cc pl") 'Queries BF2CC for player list
-        CommandResult = CommandResult.Replace(Chr(13), Chr(9))
+        CommandResult = CommandResult.Replace(ControlChars.Cr, ControlChars.Tab)
         ' Carriage returns became tabs above, so records and fields split into one flat list of 42
         ' fields per player. Player 2, for example, starts at index 42, with the name at 43 and
         ' the team at 44.
-        Dim ParsedList() As String = (CommandResult.Split(Chr(9)))
+        Dim ParsedList() As String = (CommandResult.Split(ControlChars.Tab))
         Dim BF2CCpointer As Short = 0
 
         'Parses data out of CommandResults string and puts into PlayerInfo
@@ -556,7 +556,7 @@ errcatch:
             If CountPosIP <> -1 Then
                 ' Searching from CountPosIP + 6 steps past "IP:" and the start of the address, so
                 ' the space found is the one after the address.
-                CountPosIPOver = CommandResult.IndexOf(Chr(32), (CountPosIP + 6))
+                CountPosIPOver = CommandResult.IndexOf(" "c, (CountPosIP + 6))
             End If
 
             If (CountPosIP <> -1 And CountPosIPOver <> -1) Then
@@ -565,7 +565,7 @@ errcatch:
                 IPBanInfo(IPBanCtr, 0) = Trim(CommandResult.Substring(CountPosIP, (CountPosIPOver - CountPosIP)))
                 ' The next search starts after this "IP:", so each entry is read once.
                 StartPos = CountPosIP
-                EndPos = CommandResult.IndexOf(Chr(10), CountPosIPOver)
+                EndPos = CommandResult.IndexOf(ControlChars.Lf, CountPosIPOver)
                 'Get Time left on ban.
                 If EndPos > CountPosIPOver Then
                     IPBanInfo(IPBanCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, (EndPos - CountPosIPOver)))
@@ -589,7 +589,7 @@ errcatch:
             'Get key
             CountPosKey = CommandResult.IndexOf("Key:", StartPos)
             If CountPosKey <> -1 Then
-                CountPosIPOver = CommandResult.IndexOf(Chr(32), (CountPosKey + 6))
+                CountPosIPOver = CommandResult.IndexOf(" "c, (CountPosKey + 6))
             End If
             If (CountPosKey <> -1 And CountPosIPOver <> -1) Then
                 NumKeyBans = KeyBanCtr
@@ -598,7 +598,7 @@ errcatch:
                 CountPosKey = CountPosKey + 5
                 KeyBanInfo(KeyBanCtr, 0) = Trim(CommandResult.Substring(CountPosKey, 32))
                 StartPos = CountPosKey
-                EndPos = CommandResult.IndexOf(Chr(10), CountPosIPOver)
+                EndPos = CommandResult.IndexOf(ControlChars.Lf, CountPosIPOver)
                 'Get time left on ban
                 If EndPos > CountPosIPOver Then
                     KeyBanInfo(KeyBanCtr, 1) = Trim(CommandResult.Substring(CountPosIPOver, (EndPos - CountPosIPOver)))
@@ -649,12 +649,12 @@ errcatch:
             UseBF2CC = False
             BF2CCMsg = True
         Else
-            CommandResult = CommandResult.Replace(Chr(9), "/"c)
+            CommandResult = CommandResult.Replace(ControlChars.Tab, "/"c)
 
             ' Tabs become "/" and newlines become spaces, so the whole reply splits into one list.
             ' Field 3 is the player count, 7 the server name, 8 and 13 the team codes, and 11 and
             ' 16 the ticket counts.
-            CommandResult = CommandResult.Replace(Chr(10), " "c)
+            CommandResult = CommandResult.Replace(ControlChars.Lf, " "c)
             ParsedList = (CommandResult.Split("/"c))
 
             ' A non-numeric field here raises a conversion error that jumps to errcatch.

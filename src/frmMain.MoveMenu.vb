@@ -57,10 +57,9 @@ Partial Public Class frmMain
             ShowPlayerList()
             PlayerSelected = False
             EnableDisable(2)
-            ' Style 64 shows the information icon. Style 48 below shows the exclamation icon.
-            MsgBox("The selected player(s) will be switched to the other team immediately", 64, "Battlefield 2 RCON")
+            MsgBox("The selected player(s) will be switched to the other team immediately", MsgBoxStyle.Information, "Battlefield 2 RCON")
         Else
-            MsgBox("Please Select a Player.", 48, "Battlefield 2 RCON")
+            MsgBox("Please Select a Player.", MsgBoxStyle.Exclamation, "Battlefield 2 RCON")
         End If
     End Sub
 
@@ -104,9 +103,9 @@ Partial Public Class frmMain
             ShowPlayerList()
             PlayerSelected = False
             EnableDisable(2)
-            MsgBox("The selected player(s) will be switched to the other team immediately and moved to nearest friendly CP", 64, "Battlefield 2 RCON")
+            MsgBox("The selected player(s) will be switched to the other team immediately and moved to nearest friendly CP", MsgBoxStyle.Information, "Battlefield 2 RCON")
         Else
-            MsgBox("Please Select a Player.", 48, "Battlefield 2 RCON")
+            MsgBox("Please Select a Player.", MsgBoxStyle.Exclamation, "Battlefield 2 RCON")
         End If
     End Sub
 
