@@ -102,7 +102,7 @@ Partial Public Class frmMain
         LoadProfiles()
 
         ConsoleMsg("## Battlefield 2 RCON Session Started ##")
-        timedout = False ' so it wont instantly disconnect.
+        Timedout = False ' so it wont instantly disconnect.
         lblConnState.Text = "Disconnected"
 
         InitTables()
@@ -495,7 +495,7 @@ errorhandler:
     Private Sub BanIP(ByVal Message As String)
         Dim i, n As Short
         Dim t As String
-        If BanPerm = True Then
+        If banPerm = True Then
             t = "perm"
         End If
 
@@ -558,7 +558,7 @@ errorhandler:
 
         Dim i, n As Short
         Dim t As String
-        If BanPerm = True Then
+        If banPerm = True Then
             t = "perm"
         End If
 
@@ -619,8 +619,8 @@ errorhandler:
 #Region " TIMEOUT CONTROL "
 
     Private Sub tmrTimeout_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrTimeout.Tick
-        ' The timer turns itself off, so it sets timedout once for each time it is enabled.
-        timedout = True
+        ' The timer turns itself off, so it sets Timedout once for each time it is enabled.
+        Timedout = True
         tmrTimeout.Enabled = False
     End Sub
 
